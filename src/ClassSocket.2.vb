@@ -9,7 +9,7 @@ Partial Public Class ClassSocket
     ''' </summary>
     Public Async Sub Connect(ByVal iIPAddress As Net.IPAddress)
         Try
-            mmIPAddress = iIPAddress
+            mmIPAddress = iIPAddress.ToString
             Comm = New TcpClient
             Await Comm.ConnectAsync(iIPAddress, mcPort)
             RaiseEvent Connected()
@@ -18,7 +18,7 @@ Partial Public Class ClassSocket
             Exit Try
         Catch NormalExcept As Exception
             ' Any other connect failure, such as a refused or unreachable host, is reported here.
-            RaiseEvent SendCommandTimeout(Comm, iIPAddress)
+            RaiseEvent SendCommandTimeout(Comm, iIPAddress.ToString)
         End Try
     End Sub
 

@@ -69,6 +69,33 @@ Public Class FormMain
         AddHandler Me.Load, AddressOf FormMain_Load
     End Sub
 
+    Private Sub FormMain_Load(sender As Object, e As EventArgs)
+        Try
+            '通信管理情報を更新
+            UpdateCommInfo()
+            '見守りシートを更新
+            UpdateGrid()
+
+            '警告画面・呼出画面を生成
+            mmFormAlert = FormAlert
+            AddHandler mmFormAlert.AlertConfirmed, AddressOf OnAlertConfirmed
+            mmFormCall = FormCall
+            AddHandler mmFormCall.CallConfirmed, AddressOf OnCallConfirmed
+
+            '呼出の待ち受けを開始（CallStartは戻らないため別スレッド）
+            AddHandler clsCall.Connected, AddressOf OnCallConnected
+            mmThreadCall = New System.Threading.Thread(AddressOf clsCall.CallStart)
+            mmThreadCall.IsBackground = True
+            mmThreadCall.Start()
+        Catch ex As Exception
+            Dim errlog As ClassLog.SYSLOG
+            errlog.RDT = Now.ToString
+            errlog.Func = "FormMain.Load"
+            errlog.Message = ex.Message
+            clsLog.WriteSysLog(errlog)
+        End Try
+    End Sub
+
     Private Sub FormMain_FormClosing(sender As Object, e As FormClosingEventArgs) Handles Me.FormClosing
         Try
             ' Answering No cancels the close. If showing the question throws, the error is logged
@@ -516,7 +543,7 @@ Public Class FormMain
         Try
             ' Rows are added for new sensors and refreshed for existing ones, matched by sensor
             ' number.
-            For Each snsitem As ClassDB.SENSOR In clsDB.SensorInfo
+            For Each snsitem As ClassDB.SENSOR In clsDB.SensorInfo.ToArray
                 Dim index As Integer
                 Dim row As String()
 

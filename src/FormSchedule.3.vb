@@ -844,5 +844,22 @@ Partial Public Class FormSchedule
             clsLog.WriteSysLog(o)
         End Try
     End Sub
+    '******************************************************************************
+    '* FindFirstDay / FindEveryDay / FindLastDay
+    '* 
+    '* 機能		：描画中の日のスケジュール検索
+    '* 戻り値	：SDateが描画中の日と一致する場合True
+    '* 機能説明	：CalendarViewは1日から順に日を置くので、描画中の日は日付の入ったセルの数
+    '******************************************************************************
+    Private Function FindFirstDay(ByVal sch As ClassDB.SCHEDULE) As Boolean
+        Return sch.SDate = CDate(Me.fcDate.Text & "1日")
+    End Function
+    Private Function FindEveryDay(ByVal sch As ClassDB.SCHEDULE) As Boolean
+        Dim placed As Integer = Me.mmCalendar.FindAll(Function(d As DAYINFO) d.DayName.Text <> "").Count
+        Return sch.SDate = CDate(Me.fcDate.Text & placed & "日")
+    End Function
+    Private Function FindLastDay(ByVal sch As ClassDB.SCHEDULE) As Boolean
+        Return FindEveryDay(sch)
+    End Function
 #End Region
 End Class

@@ -20,7 +20,7 @@ Public Class FormSetting
                 .Func = "FormSetting.FormSetting.Load"
                 .Message = ex.Message
             End With
-            WriteSysLog(SysLog)
+            clsLog.WriteSysLog(SysLog)
         End Try
     End Sub
 
@@ -57,7 +57,7 @@ Public Class FormSetting
                 .Func = "FormSetting.FormClosed"
                 .Message = ex.Message
             End With
-            WriteSysLog(SysLog)
+            clsLog.WriteSysLog(SysLog)
         End Try
     End Sub
 
@@ -77,7 +77,7 @@ Public Class FormSetting
                 .Func = "FormSetting.fcView.Click"
                 .Message = ex.Message
             End With
-            WriteSysLog(SysLog)
+            clsLog.WriteSysLog(SysLog)
         End Try
     End Sub
 
@@ -93,7 +93,7 @@ Public Class FormSetting
                 .Func = "FormSetting.fcClose.Click"
                 .Message = ex.Message
             End With
-            WriteSysLog(SysLog)
+            clsLog.WriteSysLog(SysLog)
         End Try
     End Sub
 End Class

@@ -10,7 +10,7 @@ Public Class FormStaff
         Try
 
             fcStaffGrid.Rows.Clear()
-            For Each rec As ClassDB.STAFF In StaffInfo
+            For Each rec As ClassDB.STAFF In clsDB.StaffInfo
                 Dim strFldString(2) As String
                 strFldString(0) = rec.Name
                 strFldString(1) = rec.MailAddress
@@ -25,7 +25,7 @@ Public Class FormStaff
                 .Func = "FormStaff.Load"
                 .Message = ex.Message
             End With
-            WriteSysLog(SysLog)
+            clsLog.WriteSysLog(SysLog)
         End Try
     End Sub
 
@@ -45,7 +45,7 @@ Public Class FormStaff
 
                 Dim rec As ClassDB.STAFF
                 Dim Indexer As Integer
-                StaffInfo.Clear()
+                clsDB.StaffInfo.Clear()
                 For Indexer = 0 To fcStaffGrid.Rows.Count - 1
                     If fcStaffGrid.Rows(Indexer).IsNewRow = False Then
                         ' Ids are renumbered from grid position, so removing the second of three
@@ -54,10 +54,10 @@ Public Class FormStaff
                         rec.Name = CType(fcStaffGrid.Rows(Indexer).Cells("fldName").Value, String)
                         rec.MailAddress = CType(fcStaffGrid.Rows(Indexer).Cells("fldMailAddress").Value, String)
                         rec.Confirmed = CType(fcStaffGrid.Rows(Indexer).Cells("fldConfirmed").Value, String)
-                        StaffInfo.Add(rec)
+                        clsDB.StaffInfo.Add(rec)
                     End If
                 Next
-                SaveStaffInfo()
+                clsDB.SaveStaffInfo()
                 Me.DialogResult = Windows.Forms.DialogResult.OK
             Else
                 ' Answering No discards all grid edits, including confirmation marks set by test
@@ -72,7 +72,7 @@ Public Class FormStaff
                 .Func = "FormStaff.FormClosed"
                 .Message = ex.Message
             End With
-            WriteSysLog(SysLog)
+            clsLog.WriteSysLog(SysLog)
         End Try
     End Sub
 
@@ -93,7 +93,7 @@ Public Class FormStaff
                 .Func = "FormStaff.fcStaffGrid.RowsAdded"
                 .Message = ex.Message
             End With
-            WriteSysLog(SysLog)
+            clsLog.WriteSysLog(SysLog)
         End Try
     End Sub
 
@@ -129,7 +129,7 @@ Public Class FormStaff
                     Dim msgTest As New MailMessage("dummy@xxx.com", fcStaffGrid.CurrentRow.Cells("fldMailAddress").Value,
                                         "NORVEVEL テスト",
                                         "メール送信")
-                    If SendMail(msgTest) = True Then
+                    If clsSMTP.SendMail(msgTest) = True Then
                         ' Only a True result marks the row confirmed; the mark is kept only if the
                         ' list is saved on close.
                         fcStaffGrid.CurrentRow.Cells("fldConfirmed").Value = "済"
@@ -152,7 +152,7 @@ Public Class FormStaff
                 .Func = "FormStaff.fcSendMail.Click"
                 .Message = ex.Message
             End With
-            WriteSysLog(SysLog)
+            clsLog.WriteSysLog(SysLog)
         End Try
     End Sub
 
@@ -168,7 +168,7 @@ Public Class FormStaff
                 .Func = "FormStaff.fcClose.Click"
                 .Message = ex.Message
             End With
-            WriteSysLog(SysLog)
+            clsLog.WriteSysLog(SysLog)
         End Try
     End Sub
 End Class

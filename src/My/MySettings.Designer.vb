@@ -50,4 +50,17 @@ Namespace My
             End Set
         End Property
     End Class
+
+    ''' <summary>
+    ''' My.Settings: the one shared MySettings instance.
+    ''' </summary>
+    <Global.Microsoft.VisualBasic.HideModuleNameAttribute()> _
+    Friend Module MySettingsProperty
+
+        Friend ReadOnly Property Settings() As Global.NORVEVEL.My.MySettings
+            Get
+                Return Global.NORVEVEL.My.MySettings.Default
+            End Get
+        End Property
+    End Module
 End Namespace
