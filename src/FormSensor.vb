@@ -405,7 +405,11 @@ Public Class FormSensor
             fcCallIPA3.Text = ""
             fcCallIPA4.Text = ""
             ' Lists are cleared before refilling; otherwise every clear would add another 60
-            ' items.
+            ' items. Mono's DomainUpDown keeps its selected index through Items.Clear, so the
+            ' selection is dropped first, as .NET's Clear does.
+            For Each lList As DomainUpDown In {fcLeaveMinute, fcLeaveSecond, fcStayMinute, fcStaySecond, fcBreathOverMinute, fcBreathOverSecond, fcBreathUnderMinute, fcBreathUnderSecond, fcHeartOverMinute, fcHeartOverSecond, fcHeartUnderMinute, fcHeartUnderSecond}
+                lList.SelectedIndex = -1
+            Next
             fcLeaveMinute.Items.Clear()
             fcLeaveSecond.Items.Clear()
             fcStayMinute.Items.Clear()

@@ -1,0 +1,209 @@
+Imports NORVEVEL
+
+''' <summary>The start, the monitoring grid and the maintenance dialogs, driven from FormMain.</summary>
+Public Class MainWindowTests
+
+    Private Shared Function RowOf(grid As DataGridView, id As Integer) As DataGridViewRow
+        Return grid.Rows.Cast(Of DataGridViewRow).First(Function(r) CInt(r.Cells("fldSensorNo").Value) = id)
+    End Function
+
+    <Fact>
+    Public Sub StartShowsOneRowPerSensor()
+        Ui.Run(Sub()
+                   Dim grid As DataGridView = Ui.Main.fcMainGrid
+                   Assert.Equal("101", RowOf(grid, 1).Cells("fldRoomNo").Value)
+                   Assert.Equal("山田花子", RowOf(grid, 1).Cells("fldClientName").Value)
+                   Assert.Equal("佐藤一郎", RowOf(grid, 2).Cells("fldClientName").Value)
+                   Assert.Equal("85", RowOf(grid, 2).Cells("fldClientAge").Value)
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub EditingARoomInTheGridRewritesSensorInf()
+        Ui.Run(Sub()
+                   Dim grid As DataGridView = Ui.Main.fcMainGrid
+                   Dim row As DataGridViewRow = RowOf(grid, 2)
+                   grid.CurrentCell = row.Cells("fldRoomNo")
+                   row.Cells("fldRoomNo").Value = "202"
+                   Assert.Contains("202,佐藤一郎,女性,85", Ui.ReadFile("Sensor.inf"))
+                   Assert.Equal("202", clsDB.SensorInfo.Find(Function(s) s.SNSID = 2).RoomNo)
+                   row.Cells("fldRoomNo").Value = "102"
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub StaffAddedInTheDialogAreSavedOnYes()
+        Ui.Run(Sub()
+                   Using answer As New Ui.Answer("Yes")
+                       answer.On(Of FormStaff)(Sub(f)
+                                                   f.fcStaffGrid.Rows.Add("田中", "tanaka@example.com", "未")
+                                                   f.fcStaffGrid.Rows.Add("鈴木", "suzuki@example.com", "未")
+                                                   f.fcClose.PerformClick()
+                                               End Sub)
+                       Ui.Main.fcStaff.PerformClick()
+                   End Using
+                   Dim text As String = Ui.ReadFile("Staff.inf")
+                   Assert.Contains("1,田中,tanaka@example.com,未", text)
+                   Assert.Contains("2,鈴木,suzuki@example.com,未", text)
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub TestMailToAnEmptyAddressIsRefused()
+        Ui.Run(Sub()
+                   Using answer As New Ui.Answer("OK", "No")
+                       answer.On(Of FormStaff)(Sub(f)
+                                                   f.fcStaffGrid.Rows.Add("空欄", "", "未")
+                                                   f.fcStaffGrid.CurrentCell = f.fcStaffGrid.Rows(f.fcStaffGrid.Rows.Count - 2).Cells("fldName")
+                                                   f.fcSendMail.PerformClick()
+                                                   f.fcClose.PerformClick()
+                                               End Sub)
+                       Ui.Main.fcStaff.PerformClick()
+                       Assert.Equal({"メールアドレスが不正です。", "更新します。"}, answer.Messages)
+                   End Using
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub SchedulePicksForADayAWeekdayAndTheMonthAreSavedAndShownAgain()
+        Ui.Run(Sub()
+                   Ui.WriteFile("Staff.inf", "1,田中,tanaka@example.com,済" & vbCrLf & "2,鈴木,suzuki@example.com,済" & vbCrLf)
+                   clsDB.LoadStaffInfo()
+                   Dim year As Integer = Now.Year + 1
+                   Dim picks As New Queue(Of String())({New String() {"田中"}, New String() {"鈴木"}, New String() {"田中", "鈴木"}})
+                   Dim redNewYear As Boolean, blackFourth As Boolean
+                   Using answer As New Ui.Answer("Yes")
+                       answer.On(Of FormSelectStaff)(Sub(f)
+                                                         Dim names As String() = picks.Dequeue
+                                                         For i As Integer = 0 To f.fcStaffList.Items.Count - 1
+                                                             f.fcStaffList.SetSelected(i, names.Contains(CStr(f.fcStaffList.Items(i))))
+                                                         Next
+                                                         f.fcOK.PerformClick()
+                                                     End Sub)
+                       answer.On(Of FormSchedule)(Sub(f)
+                                                      While f.fcDate.Text <> year & "年1月"
+                                                          f.fcNextMonth.PerformClick()
+                                                      End While
+                                                      redNewYear = DayLabel(f, 1).ForeColor = Color.Red
+                                                      blackFourth = DayLabel(f, 4).ForeColor = Color.Black
+                                                      Ui.DoubleClick(f.fcDate)
+                                                      Ui.DoubleClick(f.lblFri)
+                                                      Ui.DoubleClick(DayLabel(f, 15))
+                                                      f.fcClose.PerformClick()
+                                                  End Sub)
+                       Ui.Main.fcSchedule.PerformClick()
+                   End Using
+                   ' 1 January is New Year's Day; 4 January of the next year is a working weekday
+                   ' whenever it falls Monday to Friday.
+                   Assert.True(redNewYear)
+                   If New Date(year, 1, 4).DayOfWeek <> DayOfWeek.Sunday AndAlso New Date(year, 1, 4).DayOfWeek <> DayOfWeek.Saturday Then Assert.True(blackFourth)
+                   Dim friday As Integer = Enumerable.Range(1, 7).First(Function(d) New Date(year, 1, d).DayOfWeek = DayOfWeek.Friday)
+                   If friday = 1 Then friday = 8
+                   Dim other As Integer = If(friday = 2, 3, 2)
+                   clsDB.LoadScheduleInfo()
+                   Assert.Equal("田中" & vbTab & "鈴木" & vbTab, clsDB.ScheduleInfo.Find(Function(s) s.SDate = New Date(year, 1, 15)).StaffList)
+                   Assert.Equal("鈴木" & vbTab, clsDB.ScheduleInfo.Find(Function(s) s.SDate = New Date(year, 1, friday)).StaffList)
+                   Assert.Equal("田中" & vbTab, clsDB.ScheduleInfo.Find(Function(s) s.SDate = New Date(year, 1, other)).StaffList)
+                   Assert.Equal(31, clsDB.ScheduleInfo.Count)
+
+                   Dim shown As New Dictionary(Of Integer, String)
+                   Using answer As New Ui.Answer("No")
+                       answer.On(Of FormSchedule)(Sub(f)
+                                                      While f.fcDate.Text <> year & "年1月"
+                                                          f.fcNextMonth.PerformClick()
+                                                      End While
+                                                      For Each d As Integer In {1, 15, friday, other, 31}
+                                                          shown(d) = ListOf(f, d).Text
+                                                      Next
+                                                      f.fcClose.PerformClick()
+                                                  End Sub)
+                       Ui.Main.fcSchedule.PerformClick()
+                   End Using
+                   Assert.Equal("田中" & vbCrLf & "鈴木" & vbCrLf, shown(15))
+                   Assert.Equal("鈴木" & vbCrLf, shown(friday))
+                   Assert.Equal("田中" & vbCrLf, shown(other))
+                   For Each d As Integer In {1, 31}
+                       Assert.Equal(If(New Date(year, 1, d).DayOfWeek = DayOfWeek.Friday, "鈴木", "田中") & vbCrLf, shown(d))
+                   Next
+               End Sub)
+    End Sub
+
+    Private Shared Function DayLabel(f As FormSchedule, day As Integer) As Label
+        For n As Integer = 1 To 42
+            Dim l As Label = CType(f.Controls.Find("lblDay" & n, True)(0), Label)
+            If l.Text = CStr(day) Then Return l
+        Next
+        Throw New ArgumentException("no cell for day " & day)
+    End Function
+
+    Private Shared Function ListOf(f As FormSchedule, day As Integer) As TextBox
+        Return CType(f.Controls.Find(DayLabel(f, day).Name.Replace("lblDay", "lblList"), True)(0), TextBox)
+    End Function
+
+    Private Shared Sub EnterPassword(f As FormPassword)
+        f.fcPassword.Text = Global.NORVEVEL.My.Settings.Password
+        f.fcOK.PerformClick()
+    End Sub
+
+    <Fact>
+    Public Sub SensorsAreAddedChangedAndDeletedBehindThePassword()
+        Ui.Run(Sub()
+                   Using answer As New Ui.Answer("OK", "Yes", "Yes", "Yes", "Yes")
+                       answer.On(Of FormPassword)(AddressOf EnterPassword)
+                       answer.On(Of FormSensor)(Sub(f)
+                                                    f.fcSensorNo.Text = "1"
+                                                    f.fcAdd.PerformClick()
+                                                    f.fcSensorNo.Text = "3"
+                                                    f.fcSocketIPA1.Text = "127" : f.fcSocketIPA2.Text = "0" : f.fcSocketIPA3.Text = "0" : f.fcSocketIPA4.Text = "4"
+                                                    f.fcAdd.PerformClick()
+                                                    f.fcSensorNo.Text = "4"
+                                                    f.fcModePort.Checked = True
+                                                    f.fcPortNo.Text = "5"
+                                                    f.fcAdd.PerformClick()
+                                                    f.fcSensorNo.Text = "3"
+                                                    f.fcHeartOverValue.Text = "130"
+                                                    f.fcUpdate.PerformClick()
+                                                    f.fcSensorNo.Text = "4"
+                                                    f.fcDelete.PerformClick()
+                                                    f.fcClose.PerformClick()
+                                                End Sub)
+                       Ui.Main.fcSensor.PerformClick()
+                       Assert.Equal({"センサー番号が重複してます。", "追加します。", "追加します。", "更新します。", "削除します。"}, answer.Messages)
+                   End Using
+                   Dim lines As String() = Ui.ReadFile("Sensor.inf").Split({vbCrLf}, StringSplitOptions.RemoveEmptyEntries)
+                   Assert.StartsWith("3,True,127.0.0.4,", lines.Single(Function(l) l.StartsWith("3,")))
+                   Assert.Equal("130", lines.Single(Function(l) l.StartsWith("3,")).Split(","c)(10))
+                   Assert.DoesNotContain(lines, Function(l) l.StartsWith("4,"))
+                   Assert.Equal("3", CStr(RowOf(Ui.Main.fcMainGrid, 3).Cells("fldSensorNo").Value))
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub ANewPasswordRefusesTheOldOne()
+        Ui.Run(Sub()
+                   Dim old As String = Global.NORVEVEL.My.Settings.Password
+                   Try
+                       Using answer As New Ui.Answer("Yes")
+                           answer.On(Of FormPassword)(AddressOf EnterPassword)
+                           answer.On(Of FormSetting)(Sub(f)
+                                                         f.fcPassword.Text = "neu-" & old
+                                                         f.fcClose.PerformClick()
+                                                     End Sub)
+                           Ui.Main.fcSetting.PerformClick()
+                       End Using
+                       Assert.Equal("neu-" & old, Global.NORVEVEL.My.Settings.Password)
+                       Using answer As New Ui.Answer("OK")
+                           answer.On(Of FormPassword)(Sub(f)
+                                                          f.fcPassword.Text = old
+                                                          f.fcOK.PerformClick()
+                                                      End Sub)
+                           Ui.Main.fcSetting.PerformClick()
+                           Assert.Equal({"認証に失敗しました。"}, answer.Messages)
+                       End Using
+                   Finally
+                       Global.NORVEVEL.My.Settings.Password = old
+                       Global.NORVEVEL.My.Settings.Save()
+                   End Try
+               End Sub)
+    End Sub
+End Class
