@@ -110,18 +110,11 @@ Public Class ClassSocket
     End Sub
 
     ''' <summary>
-    ''' Connect runs on a pool thread so the caller is not blocked. A SocketException is swallowed,
-    ''' and as an Async Sub the caller cannot await or observe the outcome. This method does not
-    ''' raise Connected.
+    ''' Connect does the work: it keeps the address for reconnecting and raises Connected, whose
+    ''' handler starts receiving and initializing, or SendCommandTimeout when nothing answers.
     ''' </summary>
-    Public Async Sub CommStart(ByVal IPAddress As String)
-        Try
-            Await Task.Run(Sub()
-                               Comm.Connect(IPAddress, mcPort)
-                           End Sub).ConfigureAwait(continueOnCapturedContext:=False)
-        Catch ex As System.Net.Sockets.SocketException
-
-        End Try
+    Public Sub CommStart(ByVal IPAddress As String)
+        Connect(Net.IPAddress.Parse(IPAddress))
     End Sub
 
     Private Sub Mine_Connected() Handles Mine.Connected
@@ -190,6 +183,7 @@ Public Class ClassSocket
     End Sub
 
     Private Sub DoReceiving()
+        Receiver()
     End Sub
 
     Public Sub DoReadData()

@@ -3,7 +3,7 @@ Imports NORVEVEL
 ''' <summary>The start, the monitoring grid and the maintenance dialogs, driven from FormMain.</summary>
 Public Class MainWindowTests
 
-    Private Shared Function RowOf(grid As DataGridView, id As Integer) As DataGridViewRow
+    Friend Shared Function RowOf(grid As DataGridView, id As Integer) As DataGridViewRow
         Return grid.Rows.Cast(Of DataGridViewRow).First(Function(r) CInt(r.Cells("fldSensorNo").Value) = id)
     End Function
 
@@ -140,30 +140,25 @@ Public Class MainWindowTests
         Return CType(f.Controls.Find(DayLabel(f, day).Name.Replace("lblDay", "lblList"), True)(0), TextBox)
     End Function
 
-    Private Shared Sub EnterPassword(f As FormPassword)
-        f.fcPassword.Text = Global.NORVEVEL.My.Settings.Password
-        f.fcOK.PerformClick()
-    End Sub
-
     <Fact>
     Public Sub SensorsAreAddedChangedAndDeletedBehindThePassword()
         Ui.Run(Sub()
                    Using answer As New Ui.Answer("OK", "Yes", "Yes", "Yes", "Yes")
-                       answer.On(Of FormPassword)(AddressOf EnterPassword)
+                       answer.On(Of FormPassword)(AddressOf Ui.EnterPassword)
                        answer.On(Of FormSensor)(Sub(f)
                                                     f.fcSensorNo.Text = "1"
                                                     f.fcAdd.PerformClick()
-                                                    f.fcSensorNo.Text = "3"
-                                                    f.fcSocketIPA1.Text = "127" : f.fcSocketIPA2.Text = "0" : f.fcSocketIPA3.Text = "0" : f.fcSocketIPA4.Text = "4"
+                                                    f.fcSensorNo.Text = "5"
+                                                    f.fcSocketIPA1.Text = "127" : f.fcSocketIPA2.Text = "0" : f.fcSocketIPA3.Text = "0" : f.fcSocketIPA4.Text = "6"
                                                     f.fcAdd.PerformClick()
-                                                    f.fcSensorNo.Text = "4"
+                                                    f.fcSensorNo.Text = "6"
                                                     f.fcModePort.Checked = True
-                                                    f.fcPortNo.Text = "5"
+                                                    f.fcPortNo.Text = "8"
                                                     f.fcAdd.PerformClick()
-                                                    f.fcSensorNo.Text = "3"
+                                                    f.fcSensorNo.Text = "5"
                                                     f.fcHeartOverValue.Text = "130"
                                                     f.fcUpdate.PerformClick()
-                                                    f.fcSensorNo.Text = "4"
+                                                    f.fcSensorNo.Text = "6"
                                                     f.fcDelete.PerformClick()
                                                     f.fcClose.PerformClick()
                                                 End Sub)
@@ -171,10 +166,10 @@ Public Class MainWindowTests
                        Assert.Equal({"センサー番号が重複してます。", "追加します。", "追加します。", "更新します。", "削除します。"}, answer.Messages)
                    End Using
                    Dim lines As String() = Ui.ReadFile("Sensor.inf").Split({vbCrLf}, StringSplitOptions.RemoveEmptyEntries)
-                   Assert.StartsWith("3,True,127.0.0.4,", lines.Single(Function(l) l.StartsWith("3,")))
-                   Assert.Equal("130", lines.Single(Function(l) l.StartsWith("3,")).Split(","c)(10))
-                   Assert.DoesNotContain(lines, Function(l) l.StartsWith("4,"))
-                   Assert.Equal("3", CStr(RowOf(Ui.Main.fcMainGrid, 3).Cells("fldSensorNo").Value))
+                   Assert.StartsWith("5,True,127.0.0.6,", lines.Single(Function(l) l.StartsWith("5,")))
+                   Assert.Equal("130", lines.Single(Function(l) l.StartsWith("5,")).Split(","c)(10))
+                   Assert.DoesNotContain(lines, Function(l) l.StartsWith("6,"))
+                   Assert.Equal("5", CStr(RowOf(Ui.Main.fcMainGrid, 5).Cells("fldSensorNo").Value))
                End Sub)
     End Sub
 
@@ -184,7 +179,7 @@ Public Class MainWindowTests
                    Dim old As String = Global.NORVEVEL.My.Settings.Password
                    Try
                        Using answer As New Ui.Answer("Yes")
-                           answer.On(Of FormPassword)(AddressOf EnterPassword)
+                           answer.On(Of FormPassword)(AddressOf Ui.EnterPassword)
                            answer.On(Of FormSetting)(Sub(f)
                                                          f.fcPassword.Text = "neu-" & old
                                                          f.fcClose.PerformClick()

@@ -42,8 +42,9 @@ Friend Module Ui
     ''' <summary>The shared main window, started once from the fixture's Sensor.inf.</summary>
     Public Function Main() As NORVEVEL.FormMain
         If mmMain Is Nothing Then
-            WriteFile("Sensor.inf", SensorLine(1, True, "127.0.0.2", "", "127.0.0.3", "101", "山田花子") &
-                                    SensorLine(2, False, "...", "7", "...", "102", "佐藤一郎"))
+            WriteFile("Sensor.inf", SensorLine(1, True, "127.0.0.2", "", "127.0.0.3", "101", "山田花子", leaveSecond:=2) &
+                                    SensorLine(2, False, "...", "7", "...", "102", "佐藤一郎") &
+                                    SensorLine(3, True, "127.0.0.4", "", "...", "103", "鈴木次郎"))
             WriteFile("Staff.inf", "")
             WriteFile("Schedule.inf", "")
             mmMain = New NORVEVEL.FormMain
@@ -52,6 +53,12 @@ Friend Module Ui
         End If
         Return mmMain
     End Function
+
+    ''' <summary>Answers FormPassword with the password in force.</summary>
+    Public Sub EnterPassword(f As Global.NORVEVEL.FormPassword)
+        f.fcPassword.Text = Global.NORVEVEL.My.Settings.Password
+        f.fcOK.PerformClick()
+    End Sub
 
     ''' <summary>One Sensor.inf line: leave and stay off, limits 120/40 and 30/8 with no time set.</summary>
     Public Function SensorLine(id As Integer, network As Boolean, socket As String, port As String, callAddress As String,
