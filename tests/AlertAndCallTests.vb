@@ -1,0 +1,145 @@
+Imports NORVEVEL
+
+''' <summary>Alerts from a watched sensor, mail to the staff on duty, nurse calls and test mail.</summary>
+Public Class AlertAndCallTests
+
+    Private Shared Sub StaffOnDuty(today As Boolean)
+        Ui.WriteFile("Staff.inf", "1,田中,tanaka@example.com,済" & vbCrLf & "2,鈴木,suzuki@example.com,済" & vbCrLf)
+        Ui.WriteFile("Schedule.inf", If(today, Now.Date & ",田中" & vbTab & "鈴木" & vbTab & vbCrLf, ""))
+        clsDB.LoadStaffInfo()
+        clsDB.LoadScheduleInfo()
+    End Sub
+
+    Private Shared Function WaitUntil(condition As Func(Of Boolean), seconds As Integer) As Boolean
+        Dim until As Date = Now.AddSeconds(seconds)
+        While Not condition() AndAlso Now < until
+            Threading.Thread.Sleep(100)
+        End While
+        Return condition()
+    End Function
+
+    ''' <summary>Watches sensor 1 (leave after 2 s) while it reports an empty bed, confirms the alert and stops.</summary>
+    Private Shared Function LeaveAlert() As String
+        Dim shown As String = Nothing
+        Using sensor As New SensorStandIn("127.0.0.2", "0,0,0")
+            Ui.Run(Sub()
+                       Dim grid As DataGridView = Ui.Main.fcMainGrid
+                       Dim row As DataGridViewRow = MainWindowTests.RowOf(grid, 1)
+                       Dim alertForm As FormAlert = CType(Ui.Field(Ui.Main, "mmFormAlert"), FormAlert)
+                       Ui.ClickCell(grid, "fldOperation", row.Index)
+                       Try
+                           If Ui.WaitFor(Function() alertForm.Visible AndAlso alertForm.fcMessageGrid.Rows.Count > 0, 15) Then
+                               shown = CStr(alertForm.fcMessageGrid.Rows(0).Cells("fldName").Value) & "," &
+                                       CStr(alertForm.fcMessageGrid.Rows(0).Cells("fldMessage").Value)
+                               Ui.ClickCell(alertForm.fcMessageGrid, "fldConfirm", 0)
+                               Assert.True(Ui.WaitFor(Function() Not alertForm.Visible))
+                           End If
+                       Finally
+                           Ui.ClickCell(grid, "fldOperation", row.Index)
+                           While clsAlert.RowsCount > 0
+                               clsAlert.Delete(clsAlert.AlertInfo(0).SNSID)
+                           End While
+                       End Try
+                   End Sub)
+        End Using
+        Return shown
+    End Function
+
+    <Fact>
+    Public Sub AnAlertIsLoggedMailedPassedToTheDeviceAndShownUntilConfirmed()
+        Dim alertLog As String = IO.Path.Combine("Log", "Alert.log")
+        Dim before As Integer = Ui.ReadFile(alertLog).Length
+        IO.File.Delete(IO.Path.Combine(Ui.Folder, "MIOAlert.log"))
+        Using mail As New MailStandIn
+            Ui.Run(Sub() StaffOnDuty(True))
+            Assert.Equal("山田花子,離床", LeaveAlert())
+            Assert.Contains(",1,離床", Ui.ReadFile(alertLog).Substring(before))
+            Assert.True(WaitUntil(Function() Ui.ReadFile("MIOAlert.log").Contains(" 1 1"), 10))
+            Assert.True(WaitUntil(Function() mail.Messages.Count >= 2, 10))
+            Dim mails As List(Of MailStandIn.MAIL) = mail.Messages
+            Assert.Equal({"suzuki@example.com", "tanaka@example.com"}, mails.Take(2).Select(Function(m) m.To).OrderBy(Function(t) t))
+            For Each m As MailStandIn.MAIL In mails
+                Assert.Equal("離床", m.Subject)
+                Assert.Contains("部屋番号：101" & vbCrLf & "名前：山田花子", m.Body)
+            Next
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub WithoutAScheduleForTodayTheAlertShowsAndNoMailGoes()
+        Using mail As New MailStandIn
+            Ui.Run(Sub() StaffOnDuty(False))
+            Assert.Equal("山田花子,離床", LeaveAlert())
+            Threading.Thread.Sleep(1000)
+            Assert.Empty(mail.Messages)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub ANurseCallShowsTheResidentUntilConfirmed()
+        Ui.Run(Sub()
+                   Dim callForm As FormCall = CType(Ui.Field(Ui.Main, "mmFormCall"), FormCall)
+                   Using button As New Net.Sockets.TcpClient(New Net.IPEndPoint(Net.IPAddress.Parse("127.0.0.3"), 0))
+                       button.Connect("127.0.0.1", 5000)
+                       Assert.True(Ui.WaitFor(Function() callForm.Visible AndAlso callForm.fcMessageGrid.Rows.Count > 0))
+                       Assert.Equal("山田花子", CStr(callForm.fcMessageGrid.Rows(0).Cells("fldName").Value))
+                       Assert.Equal("101", CStr(callForm.fcMessageGrid.Rows(0).Cells("fldRoomNo").Value))
+                       Ui.ClickCell(callForm.fcMessageGrid, "fldConfirm", 0)
+                       Assert.True(Ui.WaitFor(Function() Not callForm.Visible))
+                       Assert.Equal(0, clsCall.RowsCount)
+                   End Using
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub TestMailFromTheStaffDialogIsDeliveredAndMarked()
+        Using mail As New MailStandIn
+            Dim confirmed As String = Nothing
+            Ui.Run(Sub()
+                       Using answer As New Ui.Answer("Yes", "OK", "No")
+                           answer.On(Of FormStaff)(Sub(f)
+                                                       f.fcStaffGrid.Rows.Add("試験", "shiken@example.com", "未")
+                                                       Dim row As DataGridViewRow = f.fcStaffGrid.Rows(f.fcStaffGrid.Rows.Count - 2)
+                                                       f.fcStaffGrid.CurrentCell = row.Cells("fldName")
+                                                       f.fcSendMail.PerformClick()
+                                                       confirmed = CStr(row.Cells("fldConfirmed").Value)
+                                                       f.fcClose.PerformClick()
+                                                   End Sub)
+                           Ui.Main.fcStaff.PerformClick()
+                           Assert.Equal({"テストメールを送信します。", "成功しました。", "更新します。"}, answer.Messages)
+                       End Using
+                   End Sub)
+            Assert.Equal("済", confirmed)
+            Dim sent As MailStandIn.MAIL = mail.Messages.Single
+            Assert.Equal("shiken@example.com", sent.To)
+            Assert.Equal("NORVEVEL テスト", sent.Subject)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub SendMailDeliversRecipientSubjectAndBody()
+        Using mail As New MailStandIn
+            Using message As New Net.Mail.MailMessage("dummy@xxx.com", "nurse@example.com", "件名", "本文")
+                Assert.True(clsSMTP.SendMail(message))
+            End Using
+            Dim sent As MailStandIn.MAIL = mail.Messages.Single
+            Assert.Equal({"nurse@example.com", "件名", "本文"}, {sent.To, sent.Subject, sent.Body})
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub SendMailWithAnEmptySettingReturnsFalseWithoutAServer()
+        Dim original As String = Ui.ReadFile("SMTP.inf")
+        ' ClassSMTP leaves its reader of SMTP.inf to the collector, which must close it first.
+        GC.Collect() : GC.WaitForPendingFinalizers()
+        Try
+            Ui.WriteFile("SMTP.inf", "127.0.0.1,norvevel,,norvevel@localhost" & vbCrLf)
+            Using message As New Net.Mail.MailMessage("dummy@xxx.com", "nurse@example.com", "件名", "本文")
+                Assert.False(New ClassSMTP().SendMail(message))
+            End Using
+        Finally
+            GC.Collect() : GC.WaitForPendingFinalizers()
+            Ui.WriteFile("SMTP.inf", original)
+        End Try
+    End Sub
+End Class
