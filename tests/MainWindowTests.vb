@@ -19,6 +19,17 @@ Public Class MainWindowTests
     End Sub
 
     <Fact>
+    Public Sub ClosingAsksFirstAndNoKeepsTheWindowOpen()
+        Ui.Run(Sub()
+                   Using answer As New Ui.Answer("No")
+                       Ui.Main.Close()
+                       Assert.Equal({"アプリを終了します。"}, answer.Messages)
+                   End Using
+                   Assert.True(Ui.Main.Visible)
+               End Sub)
+    End Sub
+
+    <Fact>
     Public Sub EditingARoomInTheGridRewritesSensorInf()
         Ui.Run(Sub()
                    Dim grid As DataGridView = Ui.Main.fcMainGrid
