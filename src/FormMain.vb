@@ -561,6 +561,9 @@ Public Class FormMain
                     ' name, sex, age.
                     row = New String() {snsitem.SNSID, snsitem.RoomNo, snsitem.ClientName, snsitem.ClientSex, snsitem.ClientAge}
                     fcMainGrid.Rows.Add(row)
+                    ' Mono hands every added row the template's own style object, .NET a copy each;
+                    ' the row colour shows whether that sensor is watched, so each row gets its own.
+                    fcMainGrid.Rows(fcMainGrid.Rows.Count - 1).DefaultCellStyle = New DataGridViewCellStyle(fcMainGrid.RowTemplate.DefaultCellStyle)
                     '存在する場合
                 Else
                     fcMainGrid.Rows.Item(index).Cells("fldSensorNo").Value = snsitem.SNSID

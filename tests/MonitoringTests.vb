@@ -17,6 +17,7 @@ Public Class MonitoringTests
                        Dim row As DataGridViewRow = MainWindowTests.RowOf(grid, 1)
                        Ui.ClickCell(grid, "fldOperation", row.Index)
                        Assert.Equal(Color.Aquamarine, row.DefaultCellStyle.BackColor)
+                       Assert.NotEqual(Color.Aquamarine, MainWindowTests.RowOf(grid, 3).DefaultCellStyle.BackColor)
                        Assert.True(Ui.WaitFor(Function() CStr(row.Cells("fldHeart").Value) = "75"))
                        Assert.Equal("19", CStr(row.Cells("fldBreath").Value))
                        Assert.Equal("着床", CStr(row.Cells("fldStatus").Value))
