@@ -10,14 +10,6 @@ Public Class AlertAndCallTests
         clsDB.LoadScheduleInfo()
     End Sub
 
-    Private Shared Function WaitUntil(condition As Func(Of Boolean), seconds As Integer) As Boolean
-        Dim until As Date = Now.AddSeconds(seconds)
-        While Not condition() AndAlso Now < until
-            Threading.Thread.Sleep(100)
-        End While
-        Return condition()
-    End Function
-
     ''' <summary>Watches sensor 1 (leave after 2 s) while it reports an empty bed, confirms the alert and stops.</summary>
     Private Shared Function LeaveAlert() As String
         Dim shown As String = Nothing
@@ -54,8 +46,8 @@ Public Class AlertAndCallTests
             Ui.Run(Sub() StaffOnDuty(True))
             Assert.Equal("山田花子,離床", LeaveAlert())
             Assert.Contains(",1,離床", Ui.ReadFile(alertLog).Substring(before))
-            Assert.True(WaitUntil(Function() Ui.ReadFile("MIOAlert.log").Contains(" 1 1"), 10))
-            Assert.True(WaitUntil(Function() mail.Messages.Count >= 2, 10))
+            Assert.True(Ui.WaitUntil(Function() Ui.ReadFile("MIOAlert.log").Contains(" 1 1"), 10))
+            Assert.True(Ui.WaitUntil(Function() mail.Messages.Count >= 2, 10))
             Dim mails As List(Of MailStandIn.MAIL) = mail.Messages
             Assert.Equal({"suzuki@example.com", "tanaka@example.com"}, mails.Take(2).Select(Function(m) m.To).OrderBy(Function(t) t))
             For Each m As MailStandIn.MAIL In mails

@@ -27,14 +27,6 @@ Public Class ClassSocketTests
         End Sub
     End Class
 
-    Private Shared Function WaitUntil(condition As Func(Of Boolean), seconds As Integer) As Boolean
-        Dim until As Date = Now.AddSeconds(seconds)
-        While Not condition() AndAlso Now < until
-            Threading.Thread.Sleep(50)
-        End While
-        Return condition()
-    End Function
-
     ''' <summary>Learning as FormLearn runs it: connect, receive, initialize, then learn.</summary>
     Private Shared Function Learned(address As String, initializeFirst As Boolean) As Boolean?
         Dim result As Boolean? = Nothing
@@ -45,7 +37,7 @@ Public Class ClassSocketTests
         socket.ns = socket.Comm.GetStream()
         socket.DataReceive.Start()
         If initializeFirst Then socket.Initialize() Else socket.DoLearning()
-        WaitUntil(Function() result.HasValue, 10)
+        Ui.WaitUntil(Function() result.HasValue, 10)
         socket.CommStop()
         Return result
     End Function
@@ -53,7 +45,7 @@ Public Class ClassSocketTests
     <Fact>
     Public Sub InitializingThenReadingDeliversTheSensorsValues()
         Using sensor As New SensorStandIn("127.0.0.7", "1,72,18", "1,75,19"), link As New Link("127.0.0.7")
-            Assert.True(WaitUntil(Function() link.Readings.Any(Function(r) r.Heart = 75), 10))
+            Assert.True(Ui.WaitUntil(Function() link.Readings.Any(Function(r) r.Heart = 75), 10))
             Dim last As ReceivedDataEventArgs = link.Readings.First(Function(r) r.Heart = 75)
             Assert.Equal({1, 75, 19}, {last.Status, last.Heart, last.Breath})
             Assert.Equal({True}, link.Initialized)
@@ -72,7 +64,7 @@ Public Class ClassSocketTests
     Public Sub ARefusingSensorFailsInitializingAndLearning()
         Using sensor As New SensorStandIn("127.0.0.9", "--refuse")
             Using link As New Link("127.0.0.9")
-                Assert.True(WaitUntil(Function() link.Initialized.Count > 0, 10))
+                Assert.True(Ui.WaitUntil(Function() link.Initialized.Count > 0, 10))
                 Assert.Equal({False}, link.Initialized)
             End Using
             Assert.False(Learned("127.0.0.9", False))
@@ -86,7 +78,7 @@ Public Class ClassSocketTests
                                                  s.LeaveSecond = 1
                                                  s.StaySecond = 1
                                              End Sub)
-            Assert.True(WaitUntil(Function() link.Alerts.Count >= 2, 10))
+            Assert.True(Ui.WaitUntil(Function() link.Alerts.Count >= 2, 10))
             Assert.Equal("LeaveTimeOut StayTimeOut", String.Join(" ", link.Alerts.Take(2)))
         End Using
     End Sub
@@ -95,7 +87,7 @@ Public Class ClassSocketTests
     Public Sub NoLeaveAlertWhenTheResidentReturnsInTime()
         Using sensor As New SensorStandIn("127.0.0.11", "0,70,16", "1,70,16", "0,70,16", "1,70,16", "0,70,16", "1,70,16"),
               link As New Link("127.0.0.11", Sub(s) s.LeaveSecond = 2)
-            Assert.True(WaitUntil(Function() link.Readings.Count >= 6, 12))
+            Assert.True(Ui.WaitUntil(Function() link.Readings.Count >= 6, 12))
             Assert.Empty(link.Alerts)
         End Using
     End Sub
@@ -109,7 +101,7 @@ Public Class ClassSocketTests
                                                  s.BreathOverValue = 30 : s.BreathOverSecond = 1
                                                  s.BreathUnderValue = 8 : s.BreathUnderSecond = 1
                                              End Sub)
-            Assert.True(WaitUntil(Function() link.Alerts.Count >= 2, 10))
+            Assert.True(Ui.WaitUntil(Function() link.Alerts.Count >= 2, 10))
             Threading.Thread.Sleep(1500)
             Assert.Equal("BreathUnderTimeOut HeartOverTimeOut", String.Join(" ", link.Alerts.OrderBy(Function(a) a.ToString)))
         End Using

@@ -45,6 +45,8 @@ Public Class MainWindowTests
     <Fact>
     Public Sub StaffAddedInTheDialogAreSavedOnYes()
         Ui.Run(Sub()
+                   Ui.WriteFile("Staff.inf", "")
+                   clsDB.LoadStaffInfo()
                    Using answer As New Ui.Answer("Yes")
                        answer.On(Of FormStaff)(Sub(f)
                                                    f.fcStaffGrid.Rows.Add("田中", "tanaka@example.com", "未")

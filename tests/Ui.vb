@@ -87,6 +87,15 @@ Friend Module Ui
         Return True
     End Function
 
+    ''' <summary>Waits, off the UI thread, until the condition holds or the time runs out.</summary>
+    Public Function WaitUntil(condition As Func(Of Boolean), seconds As Double) As Boolean
+        Dim until As Date = Now.AddSeconds(seconds)
+        While Not condition() AndAlso Now < until
+            Thread.Sleep(50)
+        End While
+        Return condition()
+    End Function
+
     ''' <summary>A private field, property or control of a form, read by name.</summary>
     Public Function Field(owner As Object, name As String) As Object
         Dim flags As BindingFlags = BindingFlags.Instance Or BindingFlags.Public Or BindingFlags.NonPublic
