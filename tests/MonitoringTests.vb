@@ -19,6 +19,8 @@ Public Class MonitoringTests
                        Assert.Equal(Color.Aquamarine, row.DefaultCellStyle.BackColor)
                        Assert.NotEqual(Color.Aquamarine, MainWindowTests.RowOf(grid, 3).DefaultCellStyle.BackColor)
                        Assert.True(Ui.WaitFor(Function() CStr(row.Cells("fldHeart").Value) = "75"))
+                       grid.CurrentCell = row.Cells("fldRoomNo")
+                       Assert.False(grid.BeginEdit(False))
                        Assert.Equal("19", CStr(row.Cells("fldBreath").Value))
                        Assert.Equal("着床", CStr(row.Cells("fldStatus").Value))
                        Ui.ClickCell(grid, "fldOperation", row.Index)
@@ -49,18 +51,22 @@ Public Class MonitoringTests
                End Sub)
     End Sub
 
-    <Fact>
-    Public Sub NoSensorAtTheAddressIsReportedAndTheRowGoesBack()
-        Ui.Run(Sub()
-                   Dim grid As DataGridView = Ui.Main.fcMainGrid
-                   Dim row As DataGridViewRow = MainWindowTests.RowOf(grid, 3)
-                   Using answer As New Ui.Answer("OK")
-                       Ui.ClickCell(grid, "fldOperation", row.Index)
-                       Assert.True(Ui.WaitFor(Function() answer.Messages.Count > 0 AndAlso row.DefaultCellStyle.BackColor = Color.White))
-                       Assert.Equal({"接続先の応答がありません。"}, answer.Messages)
-                   End Using
-                   Assert.Null(Ui.Main.CommInfo.Find(Function(c) c.SensorInfo.SNSID = 3).SocketComm)
-               End Sub)
+    <Theory>
+    <InlineData(3, Nothing, "接続先の応答がありません。")>
+    <InlineData(1, "--refuse", "初期化に失敗しました。")>
+    Public Sub ASensorThatDoesNotAnswerIsReportedAndTheRowGoesBack(id As Integer, standIn As String, message As String)
+        Using sensor As SensorStandIn = If(standIn Is Nothing, Nothing, New SensorStandIn("127.0.0.2", standIn))
+            Ui.Run(Sub()
+                       Dim grid As DataGridView = Ui.Main.fcMainGrid
+                       Dim row As DataGridViewRow = MainWindowTests.RowOf(grid, id)
+                       Using answer As New Ui.Answer("OK")
+                           Ui.ClickCell(grid, "fldOperation", row.Index)
+                           Assert.True(Ui.WaitFor(Function() answer.Messages.Count > 0 AndAlso row.DefaultCellStyle.BackColor = Color.White))
+                           Assert.Equal({message}, answer.Messages)
+                       End Using
+                       Assert.Null(Ui.Main.CommInfo.Find(Function(c) c.SensorInfo.SNSID = id).SocketComm)
+                   End Sub)
+        End Using
     End Sub
 
     Private Shared Function Learn(sensor As SensorStandIn) As List(Of String)
