@@ -542,7 +542,8 @@ Public Class FormMain
 
         Try
             ' Rows are added for new sensors and refreshed for existing ones, matched by sensor
-            ' number.
+            ' number. A copy is walked, because fcMainGrid_CellValueChanged writes SensorInfo back
+            ' while the cells are set (Mono raises it in Rows.Add too).
             For Each snsitem As ClassDB.SENSOR In clsDB.SensorInfo.ToArray
                 Dim index As Integer
                 Dim row As String()
