@@ -16,7 +16,7 @@ Public Class AlertAndCallTests
         Using sensor As New SensorStandIn("127.0.0.2", "0,0,0")
             Ui.Run(Sub()
                        Dim grid As DataGridView = Ui.Main.fcMainGrid
-                       Dim row As DataGridViewRow = MainWindowTests.RowOf(grid, 1)
+                       Dim row As DataGridViewRow = Ui.RowOf(grid, 1)
                        Dim alertForm As FormAlert = CType(Ui.Field(Ui.Main, "mmFormAlert"), FormAlert)
                        Ui.ClickCell(grid, "fldOperation", row.Index)
                        Try

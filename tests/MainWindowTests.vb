@@ -3,18 +3,14 @@ Imports NORVEVEL
 ''' <summary>The start, the monitoring grid and the maintenance dialogs, driven from FormMain.</summary>
 Public Class MainWindowTests
 
-    Friend Shared Function RowOf(grid As DataGridView, id As Integer) As DataGridViewRow
-        Return grid.Rows.Cast(Of DataGridViewRow).First(Function(r) CInt(r.Cells("fldSensorNo").Value) = id)
-    End Function
-
     <Fact>
     Public Sub StartShowsOneRowPerSensor()
         Ui.Run(Sub()
                    Dim grid As DataGridView = Ui.Main.fcMainGrid
-                   Assert.Equal("101", RowOf(grid, 1).Cells("fldRoomNo").Value)
-                   Assert.Equal("山田花子", RowOf(grid, 1).Cells("fldClientName").Value)
-                   Assert.Equal("佐藤一郎", RowOf(grid, 2).Cells("fldClientName").Value)
-                   Assert.Equal("85", RowOf(grid, 2).Cells("fldClientAge").Value)
+                   Assert.Equal("101", Ui.RowOf(grid, 1).Cells("fldRoomNo").Value)
+                   Assert.Equal("山田花子", Ui.RowOf(grid, 1).Cells("fldClientName").Value)
+                   Assert.Equal("佐藤一郎", Ui.RowOf(grid, 2).Cells("fldClientName").Value)
+                   Assert.Equal("85", Ui.RowOf(grid, 2).Cells("fldClientAge").Value)
                End Sub)
     End Sub
 
@@ -33,7 +29,7 @@ Public Class MainWindowTests
     Public Sub EditingARoomInTheGridRewritesSensorInf()
         Ui.Run(Sub()
                    Dim grid As DataGridView = Ui.Main.fcMainGrid
-                   Dim row As DataGridViewRow = RowOf(grid, 2)
+                   Dim row As DataGridViewRow = Ui.RowOf(grid, 2)
                    grid.CurrentCell = row.Cells("fldRoomNo")
                    row.Cells("fldRoomNo").Value = "202"
                    Assert.Contains("202,佐藤一郎,女性,85", Ui.ReadFile("Sensor.inf"))
@@ -182,7 +178,7 @@ Public Class MainWindowTests
                    Assert.StartsWith("5,True,127.0.0.6,", lines.Single(Function(l) l.StartsWith("5,")))
                    Assert.Equal("130", lines.Single(Function(l) l.StartsWith("5,")).Split(","c)(10))
                    Assert.DoesNotContain(lines, Function(l) l.StartsWith("6,"))
-                   Assert.Equal("5", CStr(RowOf(Ui.Main.fcMainGrid, 5).Cells("fldSensorNo").Value))
+                   Assert.Equal("5", CStr(Ui.RowOf(Ui.Main.fcMainGrid, 5).Cells("fldSensorNo").Value))
                End Sub)
     End Sub
 

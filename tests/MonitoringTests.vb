@@ -14,10 +14,10 @@ Public Class MonitoringTests
         Using sensor As New SensorStandIn("127.0.0.2", "1,72,18", "1,75,19")
             Ui.Run(Sub()
                        Dim grid As DataGridView = Ui.Main.fcMainGrid
-                       Dim row As DataGridViewRow = MainWindowTests.RowOf(grid, 1)
+                       Dim row As DataGridViewRow = Ui.RowOf(grid, 1)
                        Ui.ClickCell(grid, "fldOperation", row.Index)
                        Assert.Equal(Color.Aquamarine, row.DefaultCellStyle.BackColor)
-                       Assert.NotEqual(Color.Aquamarine, MainWindowTests.RowOf(grid, 3).DefaultCellStyle.BackColor)
+                       Assert.NotEqual(Color.Aquamarine, Ui.RowOf(grid, 3).DefaultCellStyle.BackColor)
                        Assert.True(Ui.WaitFor(Function() CStr(row.Cells("fldHeart").Value) = "75"))
                        grid.CurrentCell = row.Cells("fldRoomNo")
                        Assert.False(grid.BeginEdit(False))
@@ -39,7 +39,7 @@ Public Class MonitoringTests
     Public Sub ARowWithoutRoomNumberIsNotWatched()
         Ui.Run(Sub()
                    Dim grid As DataGridView = Ui.Main.fcMainGrid
-                   Dim row As DataGridViewRow = MainWindowTests.RowOf(grid, 3)
+                   Dim row As DataGridViewRow = Ui.RowOf(grid, 3)
                    grid.CurrentCell = row.Cells("fldRoomNo")
                    row.Cells("fldRoomNo").Value = ""
                    Using answer As New Ui.Answer("OK")
@@ -58,7 +58,7 @@ Public Class MonitoringTests
         Using sensor As SensorStandIn = If(standIn Is Nothing, Nothing, New SensorStandIn("127.0.0.2", standIn))
             Ui.Run(Sub()
                        Dim grid As DataGridView = Ui.Main.fcMainGrid
-                       Dim row As DataGridViewRow = MainWindowTests.RowOf(grid, id)
+                       Dim row As DataGridViewRow = Ui.RowOf(grid, id)
                        Using answer As New Ui.Answer("OK")
                            Ui.ClickCell(grid, "fldOperation", row.Index)
                            Assert.True(Ui.WaitFor(Function() answer.Messages.Count > 0 AndAlso row.DefaultCellStyle.BackColor = Color.White))
@@ -69,7 +69,7 @@ Public Class MonitoringTests
         End Using
     End Sub
 
-    Private Shared Function Learn(sensor As SensorStandIn) As List(Of String)
+    Private Shared Function Learn() As List(Of String)
         Dim messages As List(Of String) = Nothing
         Ui.Run(Sub()
                    Using answer As New Ui.Answer("Yes", "OK")
@@ -89,7 +89,7 @@ Public Class MonitoringTests
     <Fact>
     Public Sub LearningRunsTheSequenceOnTheSensor()
         Using sensor As New SensorStandIn("127.0.0.2")
-            Assert.Equal({"実行します。"}, Learn(sensor))
+            Assert.Equal({"実行します。"}, Learn())
             Assert.Contains("S -> 1", sensor.Output)
         End Using
     End Sub
@@ -97,7 +97,7 @@ Public Class MonitoringTests
     <Fact>
     Public Sub ARefusedLearningStepIsReported()
         Using sensor As New SensorStandIn("127.0.0.2", "--refuse=G")
-            Assert.Equal({"実行します。", "学習に失敗しました。"}, Learn(sensor))
+            Assert.Equal({"実行します。", "学習に失敗しました。"}, Learn())
             Assert.DoesNotContain("S -> 1", sensor.Output)
         End Using
     End Sub

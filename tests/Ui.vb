@@ -54,6 +54,11 @@ Friend Module Ui
         Return mmMain
     End Function
 
+    ''' <summary>The monitoring grid's row of a sensor.</summary>
+    Public Function RowOf(grid As DataGridView, id As Integer) As DataGridViewRow
+        Return grid.Rows.Cast(Of DataGridViewRow).First(Function(r) CInt(r.Cells("fldSensorNo").Value) = id)
+    End Function
+
     ''' <summary>Answers FormPassword with the password in force.</summary>
     Public Sub EnterPassword(f As Global.NORVEVEL.FormPassword)
         f.fcPassword.Text = Global.NORVEVEL.My.Settings.Password
