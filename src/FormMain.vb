@@ -936,7 +936,7 @@ Retry:
                         '名簿から取得
                         Dim stfinfo As ClassDB.STAFF
                         stfinfo = clsDB.StaffInfo.Find(Function(stf As ClassDB.STAFF) stf.Name = arrStaff(iosta))
-                        If Not IsNothing(stfinfo) Then
+                        If Not IsNothing(stfinfo.Name) Then
                             'メール送信
                             Dim mailmsg = New MailMessage("dummy@xxx.com", stfinfo.MailAddress, alertinfo.Message, "日時：" & DT & vbCrLf & "部屋番号：" & alertinfo.RoomNo & vbCrLf & "名前：" & alertinfo.Name)
                             ' A failure for one recipient is logged with that address and the loop

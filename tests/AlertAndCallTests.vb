@@ -3,9 +3,10 @@ Imports NORVEVEL
 ''' <summary>Alerts from a watched sensor, mail to the staff on duty, nurse calls and test mail.</summary>
 Public Class AlertAndCallTests
 
-    Private Shared Sub StaffOnDuty(today As Boolean)
+    ''' <summary>Staff.inf holds 田中 and 鈴木; today's schedule names the given names, or there is none.</summary>
+    Private Shared Sub StaffOnDuty(ParamArray names As String())
         Ui.WriteFile("Staff.inf", "1,田中,tanaka@example.com,済" & vbCrLf & "2,鈴木,suzuki@example.com,済" & vbCrLf)
-        Ui.WriteFile("Schedule.inf", If(today, Now.Date & ",田中" & vbTab & "鈴木" & vbTab & vbCrLf, ""))
+        Ui.WriteFile("Schedule.inf", If(names.Length > 0, Now.Date & "," & String.Concat(names.Select(Function(n) n & vbTab)) & vbCrLf, ""))
         clsDB.LoadStaffInfo()
         clsDB.LoadScheduleInfo()
     End Sub
@@ -37,19 +38,19 @@ Public Class AlertAndCallTests
         Return shown
     End Function
 
-    <Fact>
-    Public Sub AnAlertIsLoggedMailedPassedToTheDeviceAndShownUntilConfirmed()
+    ''' <summary>A leave alert with today's schedule naming the given staff, mailed to the given addresses.</summary>
+    Private Shared Sub AlertIsLoggedMailedPassedToTheDeviceAndShown(scheduled As String(), mailedTo As String())
         Dim alertLog As String = IO.Path.Combine("Log", "Alert.log")
         Dim before As Integer = Ui.ReadFile(alertLog).Length
         IO.File.Delete(IO.Path.Combine(Ui.Folder, "MIOAlert.log"))
         Using mail As New MailStandIn
-            Ui.Run(Sub() StaffOnDuty(True))
+            Ui.Run(Sub() StaffOnDuty(scheduled))
             Assert.Equal("山田花子,離床", LeaveAlert())
             Assert.Contains(",1,離床", Ui.ReadFile(alertLog).Substring(before))
             Assert.True(Ui.WaitUntil(Function() Ui.ReadFile("MIOAlert.log").Contains(" 1 1"), 10))
-            Assert.True(Ui.WaitUntil(Function() mail.Messages.Count >= 2, 10))
+            Assert.True(Ui.WaitUntil(Function() mail.Messages.Count >= mailedTo.Length, 10))
             Dim mails As List(Of MailStandIn.MAIL) = mail.Messages
-            Assert.Equal({"suzuki@example.com", "tanaka@example.com"}, mails.Take(2).Select(Function(m) m.To).OrderBy(Function(t) t))
+            Assert.Equal(mailedTo, mails.Take(mailedTo.Length).Select(Function(m) m.To).OrderBy(Function(t) t))
             For Each m As MailStandIn.MAIL In mails
                 Assert.Equal("離床", m.Subject)
                 Assert.Contains("部屋番号：101" & vbCrLf & "名前：山田花子", m.Body)
@@ -58,9 +59,19 @@ Public Class AlertAndCallTests
     End Sub
 
     <Fact>
+    Public Sub AnAlertIsLoggedMailedPassedToTheDeviceAndShownUntilConfirmed()
+        AlertIsLoggedMailedPassedToTheDeviceAndShown({"田中", "鈴木"}, {"suzuki@example.com", "tanaka@example.com"})
+    End Sub
+
+    <Fact>
+    Public Sub AScheduledNameMissingFromTheStaffListIsSkippedAndTheAlertStillGoesOn()
+        AlertIsLoggedMailedPassedToTheDeviceAndShown({"佐藤", "田中"}, {"tanaka@example.com"})
+    End Sub
+
+    <Fact>
     Public Sub WithoutAScheduleForTodayTheAlertShowsAndNoMailGoes()
         Using mail As New MailStandIn
-            Ui.Run(Sub() StaffOnDuty(False))
+            Ui.Run(Sub() StaffOnDuty())
             Assert.Equal("山田花子,離床", LeaveAlert())
             Threading.Thread.Sleep(1000)
             Assert.Empty(mail.Messages)
