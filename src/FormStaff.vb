@@ -77,7 +77,7 @@ Public Class FormStaff
     End Sub
 
 
-    Private Sub fcStaffGrid_RowsAdded(sender As Object, e As DataGridViewRowsAddedEventArgs) Handles fcStaffGrid.RowsAdded
+    Private Sub fcStaffGrid_UserAddedRow(sender As Object, e As DataGridViewRowEventArgs) Handles fcStaffGrid.UserAddedRow
         Try
 
             If IsNothing(fcStaffGrid.CurrentRow) = False Then
@@ -90,7 +90,7 @@ Public Class FormStaff
             Dim SysLog As ClassLog.SYSLOG
             With SysLog
                 .RDT = Now.ToString
-                .Func = "FormStaff.fcStaffGrid.RowsAdded"
+                .Func = "FormStaff.fcStaffGrid.UserAddedRow"
                 .Message = ex.Message
             End With
             clsLog.WriteSysLog(SysLog)

@@ -39,21 +39,27 @@ Public Class MainWindowTests
     End Sub
 
     <Fact>
-    Public Sub StaffAddedInTheDialogAreSavedOnYes()
+    Public Sub AStaffMemberEnteredInTheDialogIsSavedUnconfirmedBesideTheConfirmedOnes()
         Ui.Run(Sub()
-                   Ui.WriteFile("Staff.inf", "")
+                   Ui.WriteFile("Staff.inf", "1,田中,tanaka@example.com,済" & vbCrLf & "2,鈴木,suzuki@example.com,済" & vbCrLf)
                    clsDB.LoadStaffInfo()
                    Using answer As New Ui.Answer("Yes")
                        answer.On(Of FormStaff)(Sub(f)
-                                                   f.fcStaffGrid.Rows.Add("田中", "tanaka@example.com", "未")
-                                                   f.fcStaffGrid.Rows.Add("鈴木", "suzuki@example.com", "未")
+                                                   Dim grid As DataGridView = f.fcStaffGrid
+                                                   ' As the user does: F2 in the empty last row, a name, Tab, F2, an address, Enter.
+                                                   grid.CurrentCell = grid.Rows(grid.NewRowIndex).Cells("fldName")
+                                                   Ui.Key(grid, Keys.F2)
+                                                   grid.EditingControl.Text = "佐藤"
+                                                   Ui.Key(grid, Keys.Tab)
+                                                   Ui.Key(grid, Keys.F2)
+                                                   grid.EditingControl.Text = "sato@example.com"
+                                                   Ui.Key(grid, Keys.Enter)
                                                    f.fcClose.PerformClick()
                                                End Sub)
                        Ui.Main.fcStaff.PerformClick()
                    End Using
-                   Dim text As String = Ui.ReadFile("Staff.inf")
-                   Assert.Contains("1,田中,tanaka@example.com,未", text)
-                   Assert.Contains("2,鈴木,suzuki@example.com,未", text)
+                   Assert.Equal("1,田中,tanaka@example.com,済" & vbCrLf & "2,鈴木,suzuki@example.com,済" & vbCrLf & "3,佐藤,sato@example.com,未" & vbCrLf,
+                                Ui.ReadFile("Staff.inf").TrimStart(ChrW(&HFEFF)))
                End Sub)
     End Sub
 

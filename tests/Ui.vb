@@ -120,6 +120,11 @@ Friend Module Ui
         GetType(Control).GetMethod("OnDoubleClick", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(target, {EventArgs.Empty})
     End Sub
 
+    ''' <summary>Presses a key in a grid, as a user's key press does.</summary>
+    Public Sub Key(grid As DataGridView, key As Keys)
+        GetType(DataGridView).GetMethod("ProcessDataGridViewKey", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(grid, {New KeyEventArgs(key)})
+    End Sub
+
     ''' <summary>Clicks a grid cell, as a user's click does.</summary>
     Public Sub ClickCell(grid As DataGridView, column As String, row As Integer)
         Dim e As New DataGridViewCellEventArgs(grid.Columns(column).Index, row)
