@@ -83,7 +83,9 @@ Public Class MainWindowTests
     Public Sub SchedulePicksForADayAWeekdayAndTheMonthAreSavedAndShownAgain()
         Ui.Run(Sub()
                    Ui.WriteFile("Staff.inf", "1,田中,tanaka@example.com,済" & vbCrLf & "2,鈴木,suzuki@example.com,済" & vbCrLf)
+                   Ui.WriteFile("Schedule.inf", "")
                    clsDB.LoadStaffInfo()
+                   clsDB.LoadScheduleInfo()
                    Dim year As Integer = Now.Year + 1
                    Dim picks As New Queue(Of String())({New String() {"田中"}, New String() {"鈴木"}, New String() {"田中", "鈴木"}})
                    Dim redNewYear As Boolean, blackFourth As Boolean
