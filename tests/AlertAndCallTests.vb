@@ -113,6 +113,7 @@ Public Class AlertAndCallTests
                        End Using
                    End Sub)
             Assert.Equal("済", confirmed)
+            Assert.True(Ui.WaitUntil(Function() mail.Messages.Count = 1, 10))
             Dim sent As MailStandIn.MAIL = mail.Messages.Single
             Assert.Equal("shiken@example.com", sent.To)
             Assert.Equal("NORVEVEL テスト", sent.Subject)
@@ -125,6 +126,7 @@ Public Class AlertAndCallTests
             Using message As New Net.Mail.MailMessage("dummy@xxx.com", "nurse@example.com", "件名", "本文")
                 Assert.True(clsSMTP.SendMail(message))
             End Using
+            Assert.True(Ui.WaitUntil(Function() mail.Messages.Count = 1, 10))
             Dim sent As MailStandIn.MAIL = mail.Messages.Single
             Assert.Equal({"nurse@example.com", "件名", "本文"}, {sent.To, sent.Subject, sent.Body})
         End Using

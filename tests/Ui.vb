@@ -12,7 +12,10 @@ Friend Module Ui
     Private mmInvoker As Control
     Private mmMain As NORVEVEL.FormMain
 
-    ''' <summary>Runs the action on the UI thread and rethrows what it threw.</summary>
+    ''' <summary>
+    ''' Runs the action on the UI thread, with the shared main window already started (its start
+    ''' reads the .inf files that the action may write), and rethrows what it threw.
+    ''' </summary>
     Public Sub Run(action As Action)
         If mmInvoker Is Nothing Then
             Dim ready As New ManualResetEvent(False)
@@ -31,6 +34,7 @@ Friend Module Ui
         Dim err As ExceptionDispatchInfo = Nothing
         mmInvoker.Invoke(New MethodInvoker(Sub()
                                                Try
+                                                   Main()
                                                    action()
                                                Catch ex As Exception
                                                    err = ExceptionDispatchInfo.Capture(ex)
