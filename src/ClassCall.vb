@@ -84,6 +84,8 @@ Public Class ClassCall
             End While
         Catch ex As Exception
             Throw ex
+        Finally
+            If srCallServerInfo IsNot Nothing Then srCallServerInfo.Close()
         End Try
 
     End Sub
@@ -144,7 +146,7 @@ Public Class ClassCall
     Public Sub Delete(SNSID As Integer)
         Try
             Dim mmIndex As Integer = mmCallInfo.FindIndex(Function(wk As STCALL) wk.SNSID = SNSID)
-            mmCallInfo.RemoveAt(mmIndex)
+            If mmIndex <> -1 Then mmCallInfo.RemoveAt(mmIndex)
         Catch ex As System.Exception
             Throw ex
         End Try

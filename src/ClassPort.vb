@@ -449,9 +449,11 @@ Public Class ClassPort
         Catch ex As NullReferenceException
         Catch ex As Exception
             Throw ex
+        Finally
+            ' Cleared on every way out, so a poll tick arriving during handling is skipped, not
+            ' queued.
+            mmDoReceive = False
         End Try
-        ' Set only at the end, so a poll tick arriving during handling is skipped, not queued.
-        mmDoReceive = False
     End Sub
 
     Private Sub OnReadDataTimer(ByVal sender As Object, ByVal e As System.Timers.ElapsedEventArgs)
@@ -472,6 +474,8 @@ Public Class ClassPort
                     Comm.Close()
                 End If
                 Comm.Open()
+                ' 再オープンできたら再接続待ちを終える
+                mmReconnectTimer.Stop()
             End If
         Catch ex As System.UnauthorizedAccessException
             If Not mmReconnectTimer.Enabled Then

@@ -84,6 +84,8 @@ Public Class ClassSMTP
 
         Catch ex As Exception
             Throw ex
+        Finally
+            If ioReader IsNot Nothing Then ioReader.Close()
         End Try
     End Sub
 
@@ -141,6 +143,8 @@ Public Class ClassSMTP
         Try
             'Credentialの作成NetworkCredentialコンストラクタを使って送受信アカウントの作成する
             ioClient.Credentials = New NetworkCredential(mmAccount, mmPassword)
+            ' 暗号化(STARTTLS)してからアカウントとパスワードを送る
+            ioClient.EnableSsl = True
 
             'メール送信先が設定されている場合
             If MailMessage.To.ToString <> "" Then

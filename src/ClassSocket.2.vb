@@ -36,13 +36,14 @@ Partial Public Class ClassSocket
                     For i = 0 To Buffer.Length - 1
                         Buffer(i) = 0
                     Next
-                    While ns.DataAvailable
+                    While ns.DataAvailable And lng < Buffer.Length
                         If ns.CanRead Then
                             Thread.Sleep(50)
-                            lng = Await ns.ReadAsync(Buffer, 0, Buffer.Length)
+                            ' Each read goes on after the bytes already read.
+                            lng += Await ns.ReadAsync(Buffer, lng, Buffer.Length - lng)
                         End If
                     End While
-                    ' The buffer is cut to the byte count of the last read.
+                    ' The buffer is cut to the byte count read.
                     ReDim Preserve Buffer(lng - 1)
                     RaiseEvent OnDataRecived(Comm, Buffer)
                 End If
@@ -53,7 +54,8 @@ Partial Public Class ClassSocket
             ' Closing the stream or client ends the loop quietly.
             Exit Sub
         Catch NormalExcept As Exception
-            Throw NormalExcept
+            ' A network error such as a reset ends it too; the poll's failing writes reconnect.
+            Exit Sub
 
         End Try
     End Sub

@@ -67,7 +67,7 @@ Public Class ClassSocket
     Public Event ReconnectedTimeout(ByVal sender As Object, ByVal ipaddress As String)
 
     Public Sub New()
-        mmSendCommandTimer = New Timer()
+        mmSendCommandTimer = New Timer(mcNornalInterval)
         AddHandler mmSendCommandTimer.Elapsed, AddressOf OnSendCommandTimer
 
         ' Polls the device once a second while reading.
@@ -135,6 +135,10 @@ Public Class ClassSocket
 
             ' The command timeout has to be set before Initialize starts the timer.
             mmSendCommandTimer.Interval = mcNornalInterval
+            ' A reconnect that succeeds ends the reconnect wait, and polling rests until
+            ' initializing is done and DoReadData starts it again.
+            mmReconnectTimer.Stop()
+            mmReadDataTimer.Stop()
 
             Initialize()
 
@@ -145,7 +149,9 @@ Public Class ClassSocket
 
     Public Sub CommStop()
         Try
-            DataReceive.Abort()
+            ' A reply handled on the receiving thread itself may stop the link; that thread is not
+            ' aborted then, and its loop ends when the client closes below.
+            If DataReceive IsNot System.Threading.Thread.CurrentThread Then DataReceive.Abort()
 
             ' mmDoAlert True keeps any frame still being handled from starting the leave or rate
             ' timers. mmDoReceive True makes a timer tick already queued return without writing.

@@ -218,6 +218,9 @@ Public Class FormLearn
         Catch ex As Exception
             ' Any open or connect failure is shown and ends the dialog.
             MsgBox(ex.Message, MsgBoxStyle.Information, Me.Text)
+            ' 開いたポート・接続を解放
+            If clsPort IsNot Nothing Then clsPort.Comm.Close()
+            If clsSocket IsNot Nothing Then clsSocket.Comm.Close()
             ' 画面を閉じる
             Me.Close()
         End Try

@@ -433,6 +433,8 @@ Public Class FormMain
 
                             '通信オブジェクトを破棄
                             curcomm.PortComm = Nothing
+                            ' A new PortComm is made at the next start.
+                            curcomm.UnauthorizedAccess = False
 
                             '通信管理情報を更新
                             CommInfo.Item(comminfoindex) = curcomm

@@ -80,6 +80,8 @@ Public Class AlertAndCallTests
 
     <Fact>
     Public Sub ANurseCallShowsTheResidentUntilConfirmed()
+        Dim systemLog As String = IO.Path.Combine("Log", "System.log")
+        Dim before As Integer = Ui.ReadFile(systemLog).Length
         Ui.Run(Sub()
                    Dim callForm As FormCall = CType(Ui.Field(Ui.Main, "mmFormCall"), FormCall)
                    Using button As New Net.Sockets.TcpClient(New Net.IPEndPoint(Net.IPAddress.Parse("127.0.0.3"), 0))
@@ -87,11 +89,14 @@ Public Class AlertAndCallTests
                        Assert.True(Ui.WaitFor(Function() callForm.Visible AndAlso callForm.fcMessageGrid.Rows.Count > 0))
                        Assert.Equal("山田花子", CStr(callForm.fcMessageGrid.Rows(0).Cells("fldName").Value))
                        Assert.Equal("101", CStr(callForm.fcMessageGrid.Rows(0).Cells("fldRoomNo").Value))
+                       ' A second click before the list is redrawn finds the call gone.
+                       Ui.ClickCell(callForm.fcMessageGrid, "fldConfirm", 0)
                        Ui.ClickCell(callForm.fcMessageGrid, "fldConfirm", 0)
                        Assert.True(Ui.WaitFor(Function() Not callForm.Visible))
                        Assert.Equal(0, clsCall.RowsCount)
                    End Using
                End Sub)
+        Assert.DoesNotContain("FormCall", Ui.ReadFile(systemLog).Substring(before))
     End Sub
 
     <Fact>
@@ -135,15 +140,12 @@ Public Class AlertAndCallTests
     <Fact>
     Public Sub SendMailWithAnEmptySettingReturnsFalseWithoutAServer()
         Dim original As String = Ui.ReadFile("SMTP.inf")
-        ' ClassSMTP leaves its reader of SMTP.inf to the collector, which must close it first.
-        GC.Collect() : GC.WaitForPendingFinalizers()
         Try
             Ui.WriteFile("SMTP.inf", "127.0.0.1,norvevel,,norvevel@localhost" & vbCrLf)
             Using message As New Net.Mail.MailMessage("dummy@xxx.com", "nurse@example.com", "件名", "本文")
                 Assert.False(New ClassSMTP().SendMail(message))
             End Using
         Finally
-            GC.Collect() : GC.WaitForPendingFinalizers()
             Ui.WriteFile("SMTP.inf", original)
         End Try
     End Sub

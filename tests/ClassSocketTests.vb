@@ -27,19 +27,24 @@ Public Class ClassSocketTests
         End Sub
     End Class
 
-    ''' <summary>Learning as FormLearn runs it: connect, receive, initialize, then learn.</summary>
+    ''' <summary>
+    ''' Learning as FormLearn runs it: connect, receive, initialize, then learn. Nothing, had a
+    ''' command timed out although the sensor answered.
+    ''' </summary>
     Private Shared Function Learned(address As String, initializeFirst As Boolean) As Boolean?
         Dim result As Boolean? = Nothing
+        Dim timedOut As Boolean = False
         Dim socket As New ClassSocket
         AddHandler socket.Initialized, Sub(s, ok) If ok Then socket.DoLearning()
         AddHandler socket.Learned, Sub(s, ok) result = ok
+        AddHandler socket.SendCommandTimeout, Sub(s, a) timedOut = True
         socket.Comm.Connect(address, 10001)
         socket.ns = socket.Comm.GetStream()
         socket.DataReceive.Start()
         If initializeFirst Then socket.Initialize() Else socket.DoLearning()
         Ui.WaitUntil(Function() result.HasValue, 10)
         socket.CommStop()
-        Return result
+        Return If(timedOut, Nothing, result)
     End Function
 
     <Fact>
@@ -69,6 +74,30 @@ Public Class ClassSocketTests
             End Using
             Assert.False(Learned("127.0.0.9", False))
         End Using
+    End Sub
+
+    <Fact>
+    Public Sub ReadingGoesOnWhenTheSensorIsBackAfterAFailedReconnect()
+        Dim timedOut As Boolean = False
+        Dim sensor As New SensorStandIn("127.0.0.13")
+        Using link As New Link("127.0.0.13")
+            AddHandler link.Socket.ReconnectedTimeout, Sub(s, a) timedOut = True
+            Try
+                Assert.True(Ui.WaitUntil(Function() link.Readings.Count > 0, 10))
+                sensor.Dispose()
+                ' Polls fail and reconnecting is refused twice, the second time starting the 30 s wait.
+                Threading.Thread.Sleep(10000)
+                sensor = New SensorStandIn("127.0.0.13")
+                Dim count As Integer = link.Readings.Count
+                Assert.True(Ui.WaitUntil(Function() link.Readings.Count > count, 15))
+                Threading.Thread.Sleep(26000)
+                count = link.Readings.Count
+                Assert.True(Ui.WaitUntil(Function() link.Readings.Count > count, 5))
+            Finally
+                sensor.Dispose()
+            End Try
+        End Using
+        Assert.False(timedOut)
     End Sub
 
     <Fact>

@@ -2,8 +2,9 @@ Imports System.Text
 Imports System.Text.RegularExpressions
 
 ''' <summary>
-''' Test helper: runs Debian's aiosmtpd on 127.0.0.1:587 (the port ClassSMTP uses; SMTP.inf names
-''' the host) until disposed, and reads back the messages it printed.
+''' Test helper: runs the mail stand-in (stubs/MailServer, built beside the tests, with the
+''' certificate of stubs/mailcert) on 127.0.0.1:587 (the port ClassSMTP uses; SMTP.inf names the
+''' host) until disposed, and reads back the messages it printed.
 ''' </summary>
 Friend Class MailStandIn
     Implements IDisposable
@@ -17,7 +18,8 @@ Friend Class MailStandIn
     End Structure
 
     Public Sub New()
-        Dim info As New ProcessStartInfo("/usr/bin/python3", "-u -m aiosmtpd -n -l 127.0.0.1:587")
+        Dim pfx As String = IO.Path.Combine(Ui.Folder, "..", "..", "..", "..", "stubs", "MailServer", "bin", "mail.pfx")
+        Dim info As New ProcessStartInfo("mono", """" & IO.Path.Combine(Ui.Folder, "MailServer.exe") & """ """ & pfx & """")
         info.UseShellExecute = False
         info.RedirectStandardOutput = True
         mmProcess = New Process With {.StartInfo = info}
