@@ -121,6 +121,7 @@ Public Class ClassDB
             End While
             sr.Close()
         Catch ex As Exception
+            If sr IsNot Nothing Then sr.Close()
             Throw ex
         End Try
     End Sub
@@ -202,6 +203,7 @@ Public Class ClassDB
             End While
             sr.Close()
         Catch ex As Exception
+            If sr IsNot Nothing Then sr.Close()
             Throw ex
         End Try
     End Sub
@@ -254,6 +256,7 @@ Public Class ClassDB
             End While
             sr.Close()
         Catch ex As Exception
+            If sr IsNot Nothing Then sr.Close()
             Throw ex
         End Try
     End Sub

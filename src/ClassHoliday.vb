@@ -243,11 +243,11 @@ Public Class ClassHoliday
                 End Select
             Case 12 '12月
                 Select Case datDay
-                    Case 23    '天皇誕生日
-                        strHdName = "天皇誕生日"
+                    Case 23    '天皇誕生日（2018年まで）
+                        If datYear <= 2018 Then strHdName = "天皇誕生日"
                     Case 24
                         '12月23日が日曜日なら、翌日（月曜日）は振替休日
-                        If datWD = 1 Then
+                        If datWD = 1 And datYear <= 2018 Then
                             strHdName = "振替休日"
                         End If
                 End Select

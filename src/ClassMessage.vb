@@ -92,6 +92,8 @@ Public Class ClassMessage
             End While
         Catch ex As Exception
             Throw ex
+        Finally
+            If sr IsNot Nothing Then sr.Close()
         End Try
     End Sub
     ''' <summary>

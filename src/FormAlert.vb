@@ -88,9 +88,10 @@ Public Class FormAlert
                 Else
                     RaiseEvent AlertConfirmed(Me, snsid, KindOfAlert.Leave)
                 End If
-                ' The grid is not changed here. The next tick rebuilds it once clsAlert.RowsCount
-                ' changes.
+                ' The grid is not changed here; the next tick rebuilds it.
                 clsAlert.Delete(snsid)
+                ' The next tick rebuilds the grid even if a new alert keeps the count unchanged.
+                mmRowsCount = -1
             End If
         Catch ex As Exception
             Dim log As ClassLog.SYSLOG
@@ -139,6 +140,7 @@ Public Class FormAlert
             log.Func = "FormAlert.TimerMessage.Tick"
             log.Message = ex.Message
             clsLog.WriteSysLog(log)
+            mmDoTick = False
         End Try
     End Sub
 

@@ -93,6 +93,7 @@ Public Class FormCall
                 ' in clsCall.
                 RaiseEvent CallConfirmed(Me, snsid)     ' イベントで確認を通知
                 clsCall.Delete(snsid)                   ' 連絡クラスから削除
+                mmRowsCount = -1                        ' 次のTickで一覧を作り直す
             End If
         Catch ex As Exception
             Dim sysLog As ClassLog.SYSLOG
@@ -156,6 +157,7 @@ Public Class FormCall
             sysLog.Func = "FormCall.TimerMessage.Tick"
             sysLog.Message = ex.Message
             clsLog.WriteSysLog(sysLog)
+            mmDoTick = False
         End Try
     End Sub
 

@@ -151,7 +151,7 @@ Public Class FormMain
 
         Try
             '部屋番号 or 名前 or 性別 or 年齢 が更新されていたら
-            index = clsDB.SensorInfo.FindIndex(Function(sns As ClassDB.SENSOR) sns.SNSID = CInt(fcMainGrid.CurrentRow.Cells("fldSensorNo").Value))
+            index = clsDB.SensorInfo.FindIndex(Function(sns As ClassDB.SENSOR) sns.SNSID = CInt(fcMainGrid.Rows(e.RowIndex).Cells("fldSensorNo").Value))
             ' A row whose sensor number has no match in clsDB.SensorInfo is ignored.
             If index = -1 Then Exit Sub
 
@@ -163,13 +163,13 @@ Public Class FormMain
             ' without saving and without touching CommInfo.
             Select Case fcMainGrid.Columns(e.ColumnIndex).Name
                 Case "fldRoomNo"
-                    snsinfo.RoomNo = CType(fcMainGrid.CurrentRow.Cells("fldRoomNo").Value, String)
+                    snsinfo.RoomNo = CType(fcMainGrid.Rows(e.RowIndex).Cells("fldRoomNo").Value, String)
                 Case "fldClientName"
-                    snsinfo.ClientName = CType(fcMainGrid.CurrentRow.Cells("fldClientName").Value, String)
+                    snsinfo.ClientName = CType(fcMainGrid.Rows(e.RowIndex).Cells("fldClientName").Value, String)
                 Case "fldClientSex"
-                    snsinfo.ClientSex = CType(fcMainGrid.CurrentRow.Cells("fldClientSex").Value, String)
+                    snsinfo.ClientSex = CType(fcMainGrid.Rows(e.RowIndex).Cells("fldClientSex").Value, String)
                 Case "fldClientAge"
-                    snsinfo.ClientAge = CType(fcMainGrid.CurrentRow.Cells("fldClientAge").Value, String)
+                    snsinfo.ClientAge = CType(fcMainGrid.Rows(e.RowIndex).Cells("fldClientAge").Value, String)
                 Case Else
                     Exit Sub
             End Select
@@ -919,9 +919,9 @@ Retry:
             End Select
             alertinfo.RoomNo = curcomm.SensorInfo.RoomNo
 
-            ' Mail is sent only when a network is available. The alert itself is still added below
-            ' either way.
-            If My.Computer.Network.IsAvailable = True Then
+            ' Mail is sent only when a network is available and the kind has a message, which the
+            ' return kinds have not. The alert itself is still added below either way.
+            If My.Computer.Network.IsAvailable = True And alertinfo.Message <> "" Then
                 Dim DT As String = Now.ToString
                 Dim todaysch As ClassDB.SCHEDULE
                 ' Schedule dates are matched as text in "yyyy/M/d" form, with no leading zeros on

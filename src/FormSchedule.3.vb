@@ -842,6 +842,8 @@ Partial Public Class FormSchedule
             o.Func = "FormSchedule.CalendarView(" & Year & "," & Month & ")"
             o.Message = ex.Message
             clsLog.WriteSysLog(o)
+            '描画を再開する
+            Me.TableLayoutPanel.Visible = True
         End Try
     End Sub
     '******************************************************************************

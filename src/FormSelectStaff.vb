@@ -16,7 +16,8 @@ Public Class FormSelectStaff
             If InStr(Me.Text, "曜日") = 0 And InStr(Me.Text, "日") > 0 Then
                 For i As Integer = 0 To fcStaffList.Items.Count - 1
                     Dim ScheduleInfo As ClassDB.SCHEDULE = clsDB.ScheduleInfo.Find(Function(sch) (sch.SDate = Me.Text))
-                    If InStr(ScheduleInfo.StaffList, fcStaffList.Items(i)) > 0 Then
+                    ' Each name in the list ends with a tab, so a whole name is matched.
+                    If InStr(vbTab & ScheduleInfo.StaffList, vbTab & fcStaffList.Items(i) & vbTab) > 0 Then
                         ' With MultiSimple, setting SelectedIndex adds to the selection rather
                         ' than replacing it.
                         fcStaffList.SelectedIndex = i

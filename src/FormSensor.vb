@@ -259,7 +259,7 @@ Public Class FormSensor
                             Return False
                         End If
                     Else
-                        If lSns.SocketAddress <> lSckAdd Then
+                        If lSns.SNSID <> CInt(fcSensorNo.Text) Then
                             MsgBox("アドレス番号が重複してます。", MsgBoxStyle.Exclamation + MsgBoxStyle.OkOnly, IIf(Update = False, fcAdd.Text, fcUpdate.Text))
                             Return False
                         End If
@@ -278,7 +278,7 @@ Public Class FormSensor
                             Return False
                         End If
                     Else
-                        If lSns.PortNo <> CInt(fcPortNo.Text) Then
+                        If lSns.SNSID <> CInt(fcSensorNo.Text) Then
                             MsgBox("ポート番号が重複してます。", MsgBoxStyle.Exclamation + MsgBoxStyle.OkOnly, IIf(Update = False, fcAdd.Text, fcUpdate.Text))
                             Return False
                         End If
@@ -314,7 +314,7 @@ Public Class FormSensor
                         Return False
                     End If
                 Else
-                    If lSns.SNSID <> fcSensorNo.Text And lSns.CallAddress = lOptAdd Then
+                    If lSns.SNSID <> fcSensorNo.Text And lSns.SocketAddress = lOptAdd Then
                         MsgBox("オプションのアドレス番号が重複してます。", MsgBoxStyle.Exclamation + MsgBoxStyle.OkOnly, IIf(Update = False, fcAdd.Text, fcUpdate.Text))
                         Return False
                     End If

@@ -100,6 +100,45 @@ Public Class AlertAndCallTests
     End Sub
 
     <Fact>
+    Public Sub AnAlertOrCallArrivingAsAnotherIsConfirmedIsShown()
+        Ui.Run(Sub()
+                   Dim alertForm As FormAlert = CType(Ui.Field(Ui.Main, "mmFormAlert"), FormAlert)
+                   clsAlert.Add(New ClassAlert.ALERT With {.SNSID = 1, .Name = "山田花子", .Message = clsMessage.MessageLeave, .RoomNo = "101"})
+                   alertForm.Show()
+                   Assert.True(Ui.WaitFor(Function() alertForm.fcMessageGrid.Rows.Count = 1))
+                   Ui.ClickCell(alertForm.fcMessageGrid, "fldConfirm", 0)
+                   clsAlert.Add(New ClassAlert.ALERT With {.SNSID = 3, .Name = "鈴木次郎", .Message = clsMessage.MessageLeave, .RoomNo = "103"})
+                   Assert.True(Ui.WaitFor(Function() CStr(alertForm.fcMessageGrid.Rows(0).Cells("fldName").Value) = "鈴木次郎", 2))
+                   clsAlert.Delete(3)
+                   Assert.True(Ui.WaitFor(Function() Not alertForm.Visible))
+
+                   Dim callForm As FormCall = CType(Ui.Field(Ui.Main, "mmFormCall"), FormCall)
+                   clsCall.Add(New ClassCall.STCALL With {.SNSID = 1, .Name = "山田花子", .RoomNo = "101"})
+                   callForm.Show()
+                   Assert.True(Ui.WaitFor(Function() callForm.fcMessageGrid.Rows.Count = 1))
+                   Ui.ClickCell(callForm.fcMessageGrid, "fldConfirm", 0)
+                   clsCall.Add(New ClassCall.STCALL With {.SNSID = 3, .Name = "鈴木次郎", .RoomNo = "103"})
+                   Assert.True(Ui.WaitFor(Function() CStr(callForm.fcMessageGrid.Rows(0).Cells("fldName").Value) = "鈴木次郎", 2))
+                   clsCall.Delete(3)
+                   Assert.True(Ui.WaitFor(Function() Not callForm.Visible))
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub AReadingBackInRangeIsNotMailed()
+        Using mail As New MailStandIn, sensor As New SensorStandIn("127.0.0.2"), link As New Net.Sockets.TcpClient("127.0.0.2", 10001)
+            Ui.Run(Sub()
+                       StaffOnDuty("田中")
+                       ' As the sensor's link raises it when the heart rate has been back in range for a minute.
+                       Dim onAlerted As Reflection.MethodInfo = GetType(FormMain).GetMethod("OnAlerted", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic)
+                       onAlerted.Invoke(Ui.Main, {link, AlertedEventArgs.ReturnHeartAlertTimeOut})
+                   End Sub)
+            Threading.Thread.Sleep(1000)
+            Assert.Empty(mail.Messages)
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub TestMailFromTheStaffDialogIsDeliveredAndMarked()
         Using mail As New MailStandIn
             Dim confirmed As String = Nothing

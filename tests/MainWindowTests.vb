@@ -145,6 +145,33 @@ Public Class MainWindowTests
                End Sub)
     End Sub
 
+    <Fact>
+    Public Sub TheStaffPickerPreselectsOnlyTheNamesScheduledForTheDay()
+        Dim day As New Date(Now.Year + 1, 2, 15)
+        Dim selected As String() = Nothing
+        Ui.Run(Sub()
+                   Ui.WriteFile("Staff.inf", "1,田中,tanaka@example.com,済" & vbCrLf & "2,田中一,tanakah@example.com,済" & vbCrLf)
+                   Ui.WriteFile("Schedule.inf", day.ToString("yyyy/M/d") & ",田中一" & vbTab & vbCrLf)
+                   clsDB.LoadStaffInfo()
+                   clsDB.LoadScheduleInfo()
+                   Using answer As New Ui.Answer("No")
+                       answer.On(Of FormSelectStaff)(Sub(f)
+                                                         selected = f.fcStaffList.SelectedItems.Cast(Of String).ToArray
+                                                         f.fcCancel.PerformClick()
+                                                     End Sub)
+                       answer.On(Of FormSchedule)(Sub(f)
+                                                      While f.fcDate.Text <> day.Year & "年2月"
+                                                          f.fcNextMonth.PerformClick()
+                                                      End While
+                                                      Ui.DoubleClick(DayLabel(f, 15))
+                                                      f.fcClose.PerformClick()
+                                                  End Sub)
+                       Ui.Main.fcSchedule.PerformClick()
+                   End Using
+               End Sub)
+        Assert.Equal({"田中一"}, selected)
+    End Sub
+
     Private Shared Function DayLabel(f As FormSchedule, day As Integer) As Label
         For n As Integer = 1 To 42
             Dim l As Label = CType(f.Controls.Find("lblDay" & n, True)(0), Label)
@@ -160,7 +187,7 @@ Public Class MainWindowTests
     <Fact>
     Public Sub SensorsAreAddedChangedAndDeletedBehindThePassword()
         Ui.Run(Sub()
-                   Using answer As New Ui.Answer("OK", "Yes", "Yes", "Yes", "Yes")
+                   Using answer As New Ui.Answer("OK", "Yes", "Yes", "Yes", "OK", "OK", "OK", "Yes")
                        answer.On(Of FormPassword)(AddressOf Ui.EnterPassword)
                        answer.On(Of FormSensor)(Sub(f)
                                                     f.fcSensorNo.Text = "1"
@@ -175,15 +202,25 @@ Public Class MainWindowTests
                                                     f.fcSensorNo.Text = "5"
                                                     f.fcHeartOverValue.Text = "130"
                                                     f.fcUpdate.PerformClick()
+                                                    ' A change may not take another sensor's address, port or, as alert address, link address.
+                                                    f.fcSocketIPA4.Text = "2"
+                                                    f.fcUpdate.PerformClick()
+                                                    f.fcSocketIPA4.Text = "6"
+                                                    f.fcCallFunc.Checked = True
+                                                    f.fcCallIPA1.Text = "127" : f.fcCallIPA2.Text = "0" : f.fcCallIPA3.Text = "0" : f.fcCallIPA4.Text = "2"
+                                                    f.fcUpdate.PerformClick()
                                                     f.fcSensorNo.Text = "6"
+                                                    f.fcPortNo.Text = "7"
+                                                    f.fcUpdate.PerformClick()
                                                     f.fcDelete.PerformClick()
                                                     f.fcClose.PerformClick()
                                                 End Sub)
                        Ui.Main.fcSensor.PerformClick()
-                       Assert.Equal({"センサー番号が重複してます。", "追加します。", "追加します。", "更新します。", "削除します。"}, answer.Messages)
+                       Assert.Equal({"センサー番号が重複してます。", "追加します。", "追加します。", "更新します。", "アドレス番号が重複してます。",
+                                     "オプションのアドレス番号が重複してます。", "ポート番号が重複してます。", "削除します。"}, answer.Messages)
                    End Using
                    Dim lines As String() = Ui.ReadFile("Sensor.inf").Split({vbCrLf}, StringSplitOptions.RemoveEmptyEntries)
-                   Assert.StartsWith("5,True,127.0.0.6,", lines.Single(Function(l) l.StartsWith("5,")))
+                   Assert.StartsWith("5,True,127.0.0.6,,False,", lines.Single(Function(l) l.StartsWith("5,")))
                    Assert.Equal("130", lines.Single(Function(l) l.StartsWith("5,")).Split(","c)(10))
                    Assert.DoesNotContain(lines, Function(l) l.StartsWith("6,"))
                    Assert.Equal("5", CStr(Ui.RowOf(Ui.Main.fcMainGrid, 5).Cells("fldSensorNo").Value))

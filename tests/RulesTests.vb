@@ -56,6 +56,8 @@ Public Class RulesTests
     <InlineData("2026-09-21", True)>
     <InlineData("2026-11-03", True)>
     <InlineData("2026-12-15", False)>
+    <InlineData("2026-12-23", False)>
+    <InlineData("2029-12-24", False)>
     Public Sub HolidaysFollowTheJapaneseRules(day As String, holiday As Boolean)
         Dim name As String = ""
         Assert.Equal(holiday, New ClassHoliday().HolidayGet(Date.Parse(day, Globalization.CultureInfo.InvariantCulture), name))
