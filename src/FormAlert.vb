@@ -88,9 +88,9 @@ Public Class FormAlert
                 Else
                     RaiseEvent AlertConfirmed(Me, snsid, KindOfAlert.Leave)
                 End If
-                ' The grid is not changed here; the next tick rebuilds it.
+                ' The grid is not changed here; the next tick rebuilds it, even if a new alert
+                ' keeps the count unchanged.
                 clsAlert.Delete(snsid)
-                ' The next tick rebuilds the grid even if a new alert keeps the count unchanged.
                 mmRowsCount = -1
             End If
         Catch ex As Exception
