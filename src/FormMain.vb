@@ -156,7 +156,6 @@ Public Class FormMain
             If index = -1 Then Exit Sub
 
             '離床センサー情報を取得
-            snsinfo = New ClassDB.SENSOR
             snsinfo = clsDB.SensorInfo.Item(index)
 
             ' Only the four editable columns are saved. A change in any other column exits here,
@@ -934,10 +933,10 @@ Retry:
                     ' The loop stops one element short, which skips the empty piece after a
                     ' trailing tab. For example, "A" Tab "B" Tab splits into "A", "B", "" and
                     ' mails only A and B.
-                    For iosta As Integer = 0 To arrStaff.Count - 2
+                    For staffindex As Integer = 0 To arrStaff.Count - 2
                         '名簿から取得
                         Dim stfinfo As ClassDB.STAFF
-                        stfinfo = clsDB.StaffInfo.Find(Function(stf As ClassDB.STAFF) stf.Name = arrStaff(iosta))
+                        stfinfo = clsDB.StaffInfo.Find(Function(stf As ClassDB.STAFF) stf.Name = arrStaff(staffindex))
                         If Not IsNothing(stfinfo.Name) Then
                             'メール送信
                             Dim mailmsg = New MailMessage("dummy@xxx.com", stfinfo.MailAddress, alertinfo.Message, "日時：" & DT & vbCrLf & "部屋番号：" & alertinfo.RoomNo & vbCrLf & "名前：" & alertinfo.Name)
@@ -1162,7 +1161,7 @@ Retry:
             'スレッド処理
             If Me.InvokeRequired Then
                 '別のスレッドから呼ばれた場合の処理
-                Me.Invoke(New ShowFormAlertCallback(AddressOf ShowFormCall))
+                Me.Invoke(New ShowFormCallCallback(AddressOf ShowFormCall))
             Else
                 'UI スレッドから呼ばれた場合の処理
                 mmFormCall.Show()
