@@ -42,8 +42,8 @@ Public Class ClassAlert
     ''' </summary>
     Public Sub Add(Row As ALERT)
         Try
-            Dim mmIndex As Integer = clsAlert.AlertInfo.FindIndex(Function(wk As ALERT) wk.SNSID = Row.SNSID And wk.Message = Row.Message)
-            If mmIndex = -1 Then
+            Dim index As Integer = clsAlert.AlertInfo.FindIndex(Function(wk As ALERT) wk.SNSID = Row.SNSID And wk.Message = Row.Message)
+            If index = -1 Then
                 mmAlertInfo.Add(Row)
             End If
         Catch ex As Exception
@@ -56,9 +56,9 @@ Public Class ClassAlert
     ''' </summary>
     Public Sub Delete(SNSID As Integer)
         Try
-            Dim mmIndex As Integer = clsAlert.AlertInfo.FindIndex(Function(wk As ALERT) wk.SNSID = SNSID)
-            If mmIndex > -1 Then
-                mmAlertInfo.RemoveAt(mmIndex)
+            Dim index As Integer = clsAlert.AlertInfo.FindIndex(Function(wk As ALERT) wk.SNSID = SNSID)
+            If index > -1 Then
+                mmAlertInfo.RemoveAt(index)
             End If
         Catch ex As Exception
             Throw ex
@@ -67,9 +67,9 @@ Public Class ClassAlert
     Public Sub DeleteLeave(SNSID As Integer)
         '外出解除
         Try
-            Dim mmIndex As Integer = clsAlert.AlertInfo.FindIndex(Function(wk As ALERT) wk.SNSID = SNSID And wk.Message = clsMessage.MessageLeave)
-            If mmIndex > -1 Then
-                mmAlertInfo.RemoveAt(mmIndex)
+            Dim index As Integer = clsAlert.AlertInfo.FindIndex(Function(wk As ALERT) wk.SNSID = SNSID And wk.Message = clsMessage.MessageLeave)
+            If index > -1 Then
+                mmAlertInfo.RemoveAt(index)
             End If
         Catch ex As Exception
             Throw ex
@@ -81,13 +81,13 @@ Public Class ClassAlert
     Public Sub DeleteHeartAlert(SNSID As Integer)
         '心拍アラート解除
         Try
-            Dim mmIndex As Integer = clsAlert.AlertInfo.FindIndex(Function(wk As ALERT) wk.SNSID = SNSID And wk.Message = clsMessage.MessageHeartOver)
-            If mmIndex > -1 Then
-                mmAlertInfo.RemoveAt(mmIndex)
+            Dim index As Integer = clsAlert.AlertInfo.FindIndex(Function(wk As ALERT) wk.SNSID = SNSID And wk.Message = clsMessage.MessageHeartOver)
+            If index > -1 Then
+                mmAlertInfo.RemoveAt(index)
             End If
-            mmIndex = clsAlert.AlertInfo.FindIndex(Function(wk As ALERT) wk.SNSID = SNSID And wk.Message = clsMessage.MessageHeartUnder)
-            If mmIndex > -1 Then
-                mmAlertInfo.RemoveAt(mmIndex)
+            index = clsAlert.AlertInfo.FindIndex(Function(wk As ALERT) wk.SNSID = SNSID And wk.Message = clsMessage.MessageHeartUnder)
+            If index > -1 Then
+                mmAlertInfo.RemoveAt(index)
             End If
 
         Catch ex As Exception
@@ -101,13 +101,13 @@ Public Class ClassAlert
     Public Sub DeleteBreathAlert(SNSID As Integer)
         '呼吸数アラート解除
         Try
-            Dim mmIndex As Integer = clsAlert.AlertInfo.FindIndex(Function(wk As ALERT) wk.SNSID = SNSID And wk.Message = clsMessage.MessageBreathOver)
-            If mmIndex > -1 Then
-                mmAlertInfo.RemoveAt(mmIndex)
+            Dim index As Integer = clsAlert.AlertInfo.FindIndex(Function(wk As ALERT) wk.SNSID = SNSID And wk.Message = clsMessage.MessageBreathOver)
+            If index > -1 Then
+                mmAlertInfo.RemoveAt(index)
             End If
-            mmIndex = clsAlert.AlertInfo.FindIndex(Function(wk As ALERT) wk.SNSID = SNSID And wk.Message = clsMessage.MessageBreathUnder)
-            If mmIndex > -1 Then
-                mmAlertInfo.RemoveAt(mmIndex)
+            index = clsAlert.AlertInfo.FindIndex(Function(wk As ALERT) wk.SNSID = SNSID And wk.Message = clsMessage.MessageBreathUnder)
+            If index > -1 Then
+                mmAlertInfo.RemoveAt(index)
             End If
         Catch ex As Exception
             Throw ex

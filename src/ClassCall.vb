@@ -45,8 +45,6 @@ Public Class ClassCall
     ''' </summary>
     Public Sub New()
 
-        Dim eee As String
-
         mmCallInfo = New System.Collections.Generic.List(Of STCALL)
         Try
             mmCallServerInfoPath = My.Application.Info.DirectoryPath & "\CallServer.inf"
@@ -56,8 +54,7 @@ Public Class ClassCall
 
         Catch ex As Exception
 
-            eee = "クラス作成に失敗しました。"
-            MsgBox(eee, MsgBoxStyle.Critical + MsgBoxStyle.OkOnly, "ClassCall")
+            MsgBox("クラス作成に失敗しました。", MsgBoxStyle.Critical + MsgBoxStyle.OkOnly, "ClassCall")
             End
         End Try
 
@@ -145,8 +142,8 @@ Public Class ClassCall
     End Sub
     Public Sub Delete(SNSID As Integer)
         Try
-            Dim mmIndex As Integer = mmCallInfo.FindIndex(Function(wk As STCALL) wk.SNSID = SNSID)
-            If mmIndex <> -1 Then mmCallInfo.RemoveAt(mmIndex)
+            Dim index As Integer = mmCallInfo.FindIndex(Function(wk As STCALL) wk.SNSID = SNSID)
+            If index <> -1 Then mmCallInfo.RemoveAt(index)
         Catch ex As System.Exception
             Throw ex
         End Try

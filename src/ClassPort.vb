@@ -206,11 +206,11 @@ Public Class ClassPort
         ' while this reply is being handled.
         mmDoReceive = True
         Try
-            Dim mmReceivedData As String = Nothing
+            Dim recvData As String = Nothing
             ' Collects only the bytes already buffered. A reply that arrives in pieces reaches a
             ' later call as a separate, shorter reply.
             While (Not Comm.BytesToRead = 0)
-                mmReceivedData = mmReceivedData & Comm.ReadExisting()
+                recvData = recvData & Comm.ReadExisting()
                 Application.DoEvents()
             End While
             ' mmSendCommand records which step of a sequence the last write belongs to, so the
@@ -218,14 +218,14 @@ Public Class ClassPort
             ' "0" on the wire and differ only in what happens after the reply.
             Select Case mmSendCommand
                 Case "I0"
-                    If mmReceivedData.Length = 1 And mmReceivedData = "1" Then
+                    If recvData.Length = 1 And recvData = "1" Then
                         mmSendCommand = "W"
                         Comm.Write("W")
                     Else
                         RaiseEvent Initialized(sender, False)
                     End If
                 Case "W"
-                    If mmReceivedData.Length = 1 And mmReceivedData = "1" Then
+                    If recvData.Length = 1 And recvData = "1" Then
                         ' The empty tag matches no case, so any further reply after initialization
                         ' is ignored.
                         mmSendCommand = ""
@@ -235,7 +235,7 @@ Public Class ClassPort
                         RaiseEvent Initialized(sender, False)
                     End If
                 Case "R0"
-                    If mmReceivedData.Length = 1 And mmReceivedData = "1" Then
+                    If recvData.Length = 1 And recvData = "1" Then
                         mmSendCommand = "4"
                         Comm.Write("4")
                     Else
@@ -249,20 +249,20 @@ Public Class ClassPort
                     ' and breathing rate in 4-6. The rest is ignored. Any other length is dropped
                     ' without an event, and the tag stays "4" until the next poll sets it back to
                     ' "R0".
-                    If mmReceivedData.Length = 31 Then
-                        Dim mmStatus As Integer
-                        Dim mmHeart As Integer
-                        Dim mmBreath As Integer
-                        mmStatus = CInt(mmReceivedData.Substring(0, 1))
-                        mmHeart = CInt(mmReceivedData.Substring(1, 3))
-                        mmBreath = CInt(mmReceivedData.Substring(4, 3))
+                    If recvData.Length = 31 Then
+                        Dim recvStatus As Integer
+                        Dim recvHeart As Integer
+                        Dim recvBreath As Integer
+                        recvStatus = CInt(recvData.Substring(0, 1))
+                        recvHeart = CInt(recvData.Substring(1, 3))
+                        recvBreath = CInt(recvData.Substring(4, 3))
                         ' Each countdown below starts only when its timer is not already running,
                         ' and any reading that breaks its condition stops it. An alert therefore
                         ' fires only if the condition holds in every reading for the whole
                         ' interval. Setting both minute and second to zero skips the check
                         ' entirely.
                         If LeaveMinute <> 0 Or LeaveSecond <> 0 Then
-                            If mmStatus = 0 Then
+                            If recvStatus = 0 Then
                                 ' mmDoAlert False means the code is watching for absence. The
                                 ' leave alert sets it True, which arms the stay countdown and
                                 ' holds off rate alerts. The stay alert or CancelAlert sets it
@@ -289,7 +289,7 @@ Public Class ClassPort
                             ' Status 0 stops the stay countdown. The countdown needs a nonzero
                             ' status after a leave alert, so a return must last the whole stay
                             ' interval.
-                            If mmStatus = 0 Then
+                            If recvStatus = 0 Then
                                 If mmStayTimer.Enabled = True Then
                                     mmStayTimer.Stop()
                                 End If
@@ -309,7 +309,7 @@ Public Class ClassPort
                         If HeartOverMinute <> 0 Or HeartOverSecond <> 0 Then
                             ' A status of 0 stops the rate countdowns, so rates are judged only
                             ' while status is nonzero.
-                            If mmStatus = 0 Then
+                            If recvStatus = 0 Then
                                 If mmHeartOverTimer.Enabled = True Then
                                     mmHeartOverTimer.Stop()
                                 End If
@@ -317,7 +317,7 @@ Public Class ClassPort
                                 ' Over uses >= and under uses <=. The return check below uses
                                 ' strict bounds, so a rate equal to a limit still counts as out of
                                 ' range.
-                                If mmDoAlert = False And mmDoAlertHeart = False And mmHeart >= HeartOverValue Then
+                                If mmDoAlert = False And mmDoAlertHeart = False And recvHeart >= HeartOverValue Then
                                     If mmHeartOverTimer.Enabled = False Then
                                         mmHeartOverTimer.Interval = HeartOverMinute * mcOneMinutes + HeartOverSecond * 1000
                                         mmHeartOverTimer.Start()
@@ -330,12 +330,12 @@ Public Class ClassPort
                             End If
                         End If
                         If HeartUnderMinute <> 0 Or HeartUnderSecond <> 0 Then
-                            If mmStatus = 0 Then
+                            If recvStatus = 0 Then
                                 If mmHeartUnderTimer.Enabled = True Then
                                     mmHeartUnderTimer.Stop()
                                 End If
                             Else
-                                If mmDoAlert = False And mmDoAlertHeart = False And mmHeart <= HeartUnderValue Then
+                                If mmDoAlert = False And mmDoAlertHeart = False And recvHeart <= HeartUnderValue Then
                                     If mmHeartUnderTimer.Enabled = False Then
                                         mmHeartUnderTimer.Interval = HeartUnderMinute * mcOneMinutes + HeartUnderSecond * 1000
                                         mmHeartUnderTimer.Start()
@@ -348,12 +348,12 @@ Public Class ClassPort
                             End If
                         End If
                         If BreathOverMinute <> 0 Or BreathOverSecond <> 0 Then
-                            If mmStatus = 0 Then
+                            If recvStatus = 0 Then
                                 If mmBreathOverTimer.Enabled = True Then
                                     mmBreathOverTimer.Stop()
                                 End If
                             Else
-                                If mmDoAlert = False And mmDoAlertBreath = False And mmBreath >= BreathOverValue Then
+                                If mmDoAlert = False And mmDoAlertBreath = False And recvBreath >= BreathOverValue Then
                                     If mmBreathOverTimer.Enabled = False Then
                                         mmBreathOverTimer.Interval = BreathOverMinute * mcOneMinutes + BreathOverSecond * 1000
                                         mmBreathOverTimer.Start()
@@ -366,12 +366,12 @@ Public Class ClassPort
                             End If
                         End If
                         If BreathUnderMinute <> 0 Or BreathUnderSecond <> 0 Then
-                            If mmStatus = 0 Then
+                            If recvStatus = 0 Then
                                 If mmBreathUnderTimer.Enabled = True Then
                                     mmBreathUnderTimer.Stop()
                                 End If
                             Else
-                                If mmDoAlert = False And mmDoAlertBreath = False And mmBreath <= BreathUnderValue Then
+                                If mmDoAlert = False And mmDoAlertBreath = False And recvBreath <= BreathUnderValue Then
                                     If mmBreathUnderTimer.Enabled = False Then
                                         mmBreathUnderTimer.Interval = BreathUnderMinute * mcOneMinutes + BreathUnderSecond * 1000
                                         mmBreathUnderTimer.Start()
@@ -387,7 +387,7 @@ Public Class ClassPort
                         ' raises ReturnHeartAlertTimeOut and re-arms heart alerts. Any
                         ' out-of-range reading restarts that minute.
                         If mmDoAlertHeart = True Then
-                            If mmHeart < HeartOverValue And mmHeart > HeartUnderValue Then
+                            If recvHeart < HeartOverValue And recvHeart > HeartUnderValue Then
                                 If mmReturnHeartAlertTimer.Enabled = False Then
                                     mmReturnHeartAlertTimer.Interval = 1 * mcOneMinutes
                                     mmReturnHeartAlertTimer.Start()
@@ -403,7 +403,7 @@ Public Class ClassPort
                             End If
                         End If
                         If mmDoAlertBreath = True Then
-                            If mmBreath < BreathOverValue And mmBreath > BreathUnderValue Then
+                            If recvBreath < BreathOverValue And recvBreath > BreathUnderValue Then
                                 If mmReturnBreathAlertTimer.Enabled = False Then
                                     mmReturnBreathAlertTimer.Interval = 1 * mcOneMinutes
                                     mmReturnBreathAlertTimer.Start()
@@ -419,27 +419,27 @@ Public Class ClassPort
                             End If
                         End If
                         Dim args As New ReceivedDataEventArgs
-                        args.Status = mmStatus
-                        args.Heart = mmHeart
-                        args.Breath = mmBreath
+                        args.Status = recvStatus
+                        args.Heart = recvHeart
+                        args.Breath = recvBreath
                         RaiseEvent ReceivedData(sender, args)
                     End If
                 Case "L0"
-                    If mmReceivedData.Length = 1 And mmReceivedData = "1" Then
+                    If recvData.Length = 1 And recvData = "1" Then
                         mmSendCommand = "G"
                         Comm.Write("G")
                     Else
                         RaiseEvent Learned(sender, False)
                     End If
                 Case "G"
-                    If mmReceivedData.Length = 1 And mmReceivedData = "1" Then
+                    If recvData.Length = 1 And recvData = "1" Then
                         mmSendCommand = "S"
                         Comm.Write("S")
                     Else
                         RaiseEvent Learned(sender, False)
                     End If
                 Case "S"
-                    If mmReceivedData.Length = 1 And mmReceivedData = "1" Then
+                    If recvData.Length = 1 And recvData = "1" Then
                         RaiseEvent Learned(sender, True)
                     Else
                         RaiseEvent Learned(sender, False)
