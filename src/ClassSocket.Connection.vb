@@ -31,7 +31,7 @@ Partial Public Class ClassSocket
                 System.Windows.Forms.Application.DoEvents()
                 If ns.DataAvailable Then
                     ' The array has 129 bytes, indices 0 to 128.
-                    ReDim Buffer(128)
+                    ReDim Buffer(mcBuffSize)
                     Dim lng As Integer = 0
                     For i = 0 To Buffer.Length - 1
                         Buffer(i) = 0

@@ -479,11 +479,8 @@ Public Class ClassSocket
     End Sub
 
     Private Sub Mine_OnDataRecived(ByVal sender As Object, ByVal data() As Byte) Handles Mine.OnDataRecived
-        Dim terminateCode As Char
         Dim charEncoder As System.Text.Encoding
         Dim bufReturnData As Byte()
-
-        terminateCode = "0"
 
         charEncoder = System.Text.Encoding.ASCII
 
@@ -509,7 +506,6 @@ Public Class ClassSocket
                     ' it with Initialized False.
                     If data.Length = 1 And data(0) = &H31 Then
                         mmSendCommand = "W"
-                        terminateCode = "0"
                         bufReturnData = charEncoder.GetBytes("W")
                         ns.Write(bufReturnData, 0, bufReturnData.Length)
                         Exit Sub
@@ -521,8 +517,6 @@ Public Class ClassSocket
                 Case "W"
                     If data.Length = 1 And data(0) = &H31 Then
                         mmSendCommand = ""
-
-                        terminateCode = "0"
 
                         ' "000" is the last write of initialization. mmSendCommand is cleared so
                         ' later replies match no step until a new command starts.
@@ -542,21 +536,18 @@ Public Class ClassSocket
                     If data.Length = 1 And data(0) = &H31 Then
                         mmSendCommand = "4"
 
-                        terminateCode = "0"
-
                         bufReturnData = charEncoder.GetBytes("4")
                         ns.Write(bufReturnData, 0, bufReturnData.Length)
                         Exit Sub
                     Else
                         'no learn data
                         mmSendCommand = "R0"
-                        terminateCode = "0"
                         bufReturnData = charEncoder.GetBytes("0")
                         ns.Write(bufReturnData, 0, bufReturnData.Length)
                         Exit Sub
                     End If
                 Case "4"
-                    strData = charEncoder.GetString(data.ToArray())
+                    strData = charEncoder.GetString(data)
 
                     ' Only a 31 character frame is parsed. Character 0 is the status, 1 to 3 the
                     ' heart rate and 4 to 6 the breathing rate, so "1072018..." gives status 1,
@@ -781,7 +772,6 @@ Public Class ClassSocket
                     ' it with Learned False.
                     If data.Length = 1 And data(0) = &H31 Then
                         mmSendCommand = "G"
-                        terminateCode = "0"
                         bufReturnData = charEncoder.GetBytes("G")
                         ns.Write(bufReturnData, 0, bufReturnData.Length)
                         Exit Sub
@@ -792,7 +782,6 @@ Public Class ClassSocket
                 Case "G"
                     If data.Length = 1 And data(0) = &H31 Then
                         mmSendCommand = "S"
-                        terminateCode = "0"
                         bufReturnData = charEncoder.GetBytes("S")
                         ns.Write(bufReturnData, 0, bufReturnData.Length)
                         Exit Sub
