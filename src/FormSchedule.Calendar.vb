@@ -699,9 +699,8 @@ Partial Public Class FormSchedule
 
             ' A single ClassHoliday instance and a single sHoliday variable are reused for the
             ' holiday check of every day in the month.
-            Dim mClass As New ClassHoliday
+            Dim clsHoliday As New ClassHoliday
             Dim sHoliday As String = ""
-            Dim mDAY As New DAYINFO
 
             ' Every cell is reset before any day is placed. Cells the month does not reach
             ' therefore keep mmControlColor, empty text and a hidden list, and nothing from the
@@ -731,10 +730,9 @@ Partial Public Class FormSchedule
                 mmCalendar(i).DayList.Visible = False
             Next i
 
-            ' Despite its name, row holds a cell index from 0 to 41, not a grid row. The latest
-            ' possible start is cell 6, and 6 + 30 = 36, so a 31-day month always fits in the 42
-            ' cells.
-            Dim row As Integer
+            ' cellindex runs from 0 to 41. The latest possible start is cell 6, and 6 + 30 = 36, so
+            ' a 31-day month always fits in the 42 cells.
+            Dim cellindex As Integer
             For i = 1 To 31
                 Select Case i
                     Case 1 '1日
@@ -743,27 +741,27 @@ Partial Public Class FormSchedule
                         ' example, if the 1st is a Wednesday it goes in cell 3, and the 15th goes
                         ' in cell 17.
                         Select Case CDate(Year & "/" & Month & "/1").DayOfWeek
-                            Case System.DayOfWeek.Sunday : row = 0
-                            Case System.DayOfWeek.Monday : row = 1
-                            Case System.DayOfWeek.Tuesday : row = 2
-                            Case System.DayOfWeek.Wednesday : row = 3
-                            Case System.DayOfWeek.Thursday : row = 4
-                            Case System.DayOfWeek.Friday : row = 5
-                            Case System.DayOfWeek.Saturday : row = 6
+                            Case System.DayOfWeek.Sunday : cellindex = 0
+                            Case System.DayOfWeek.Monday : cellindex = 1
+                            Case System.DayOfWeek.Tuesday : cellindex = 2
+                            Case System.DayOfWeek.Wednesday : cellindex = 3
+                            Case System.DayOfWeek.Thursday : cellindex = 4
+                            Case System.DayOfWeek.Friday : cellindex = 5
+                            Case System.DayOfWeek.Saturday : cellindex = 6
                         End Select
-                        mmCalendar(row).DayName.Text = 1
+                        mmCalendar(cellindex).DayName.Text = 1
                         ' White marks a cell that holds a day of this month. Empty cells keep
                         ' mmControlColor from the reset above.
-                        mmCalendar(row).DayName.BackColor = Color.White
+                        mmCalendar(cellindex).DayName.BackColor = Color.White
                         ' This runs after the column colour has been set, so a holiday shows red
                         ' even when it falls in the Saturday or weekday columns.
-                        If mClass.HolidayGet(CDate(Year & "/" & Month & "/1"), sHoliday) Then
-                            mmCalendar(row).DayName.ForeColor = Color.Red
+                        If clsHoliday.HolidayGet(CDate(Year & "/" & Month & "/1"), sHoliday) Then
+                            mmCalendar(cellindex).DayName.ForeColor = Color.Red
                         End If
 
                         ' The staff list is shown only for cells that hold a day. Cells outside
                         ' the month stay hidden after the reset.
-                        mmCalendar(row).DayList.Visible = True
+                        mmCalendar(cellindex).DayList.Visible = True
                         '一覧表示処理
                         Dim target As ClassDB.SCHEDULE
                         ' Which entry matches depends on FindFirstDay. If nothing matches, Find
@@ -774,59 +772,59 @@ Partial Public Class FormSchedule
                             ' StaffList separates names with tabs, and each tab becomes a line
                             ' break so that each name shows on its own line. For example, "A" tab
                             ' "B" shows as two lines.
-                            mmCalendar(row).DayList.Text = target.StaffList.Replace(vbTab, vbNewLine)
+                            mmCalendar(cellindex).DayList.Text = target.StaffList.Replace(vbTab, vbNewLine)
                         Else
-                            mmCalendar(row).DayList.Text = ""
+                            mmCalendar(cellindex).DayList.Text = ""
                         End If
 
                     Case 29, 30, 31
-                        ' Checking this before `row += 1` matters because `Exit For` also ends
-                        ' days 30 and 31. Once a day number is not a valid date, no later day in
-                        ' the month can be one. For example, day 29 of a non-leap February stops
+                        ' Checking this before `cellindex += 1` matters because `Exit For` also
+                        ' ends days 30 and 31. Once a day number is not a valid date, no later day
+                        ' in the month can be one. For example, day 29 of a non-leap February stops
                         ' the loop and leaves cells after day 28 hidden and in mmControlColor.
                         If Not IsDate(Year & "/" & Month & "/" & i) Then Exit For '存在しない日付は処理しない
                         ' This is reached only after the date check passes, so a day that does not
                         ' exist never uses up a cell.
-                        row += 1
-                        mmCalendar(row).DayName.Text = i
+                        cellindex += 1
+                        mmCalendar(cellindex).DayName.Text = i
                         ' A valid day 29 to 31 gets the same white background, holiday check and
                         ' visible list as the other days.
-                        mmCalendar(row).DayName.BackColor = Color.White
-                        If mClass.HolidayGet(CDate(Year & "/" & Month & "/" & i), sHoliday) Then
-                            mmCalendar(row).DayName.ForeColor = Color.Red
+                        mmCalendar(cellindex).DayName.BackColor = Color.White
+                        If clsHoliday.HolidayGet(CDate(Year & "/" & Month & "/" & i), sHoliday) Then
+                            mmCalendar(cellindex).DayName.ForeColor = Color.Red
                         End If
-                        mmCalendar(row).DayList.Visible = True
+                        mmCalendar(cellindex).DayList.Visible = True
                         '一覧表示処理
                         Dim target As ClassDB.SCHEDULE
                         ' Days 29 to 31 use FindLastDay to pick the entry, not FindEveryDay.
                         target = mmScheduleInfo.Find(New Predicate(Of ClassDB.SCHEDULE)(AddressOf FindLastDay))
                         If Not IsNothing(target.StaffList) Then
-                            mmCalendar(row).DayList.Text = target.StaffList.Replace(vbTab, vbNewLine)
+                            mmCalendar(cellindex).DayList.Text = target.StaffList.Replace(vbTab, vbNewLine)
                         Else
-                            mmCalendar(row).DayList.Text = ""
+                            mmCalendar(cellindex).DayList.Text = ""
                         End If
                     Case Else
                         ' Each day goes in the cell after the previous day's, so days must be
-                        ' handled in ascending order starting from the 1st. Otherwise row has no
-                        ' start point.
-                        row += 1
-                        mmCalendar(row).DayName.Text = i
+                        ' handled in ascending order starting from the 1st. Otherwise cellindex has
+                        ' no start point.
+                        cellindex += 1
+                        mmCalendar(cellindex).DayName.Text = i
                         ' Setting this after the reset means a cell that held a day last month but
                         ' not this month goes back to mmControlColor.
-                        mmCalendar(row).DayName.BackColor = Color.White
-                        If mClass.HolidayGet(CDate(Year & "/" & Month & "/" & i), sHoliday) Then
-                            mmCalendar(row).DayName.ForeColor = Color.Red
+                        mmCalendar(cellindex).DayName.BackColor = Color.White
+                        If clsHoliday.HolidayGet(CDate(Year & "/" & Month & "/" & i), sHoliday) Then
+                            mmCalendar(cellindex).DayName.ForeColor = Color.Red
                         End If
-                        mmCalendar(row).DayList.Visible = True
+                        mmCalendar(cellindex).DayList.Visible = True
                         '一覧表示処理
                         Dim target As ClassDB.SCHEDULE
                         ' Days 2 to 28 exist in every month, so they skip the date check and use
                         ' FindEveryDay.
                         target = mmScheduleInfo.Find(New Predicate(Of ClassDB.SCHEDULE)(AddressOf FindEveryDay))
                         If Not IsNothing(target.StaffList) Then
-                            mmCalendar(row).DayList.Text = target.StaffList.Replace(vbTab, vbNewLine)
+                            mmCalendar(cellindex).DayList.Text = target.StaffList.Replace(vbTab, vbNewLine)
                         Else
-                            mmCalendar(row).DayList.Text = ""
+                            mmCalendar(cellindex).DayList.Text = ""
                         End If
                 End Select
 

@@ -372,7 +372,7 @@ Partial Public Class FormSchedule
     Private Sub lblDay2_DoubleClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles lblDay2.DoubleClick
         Try
             ' lblDay2 maps to index 1, and each following handler adds one.
-            Me.DialogScheduleDayShow(CInt(1))
+            Me.DialogScheduleDayShow(1)
         Catch ex As Exception
             Dim SL As ClassLog.SYSLOG
             SL.RDT = Now.ToString
@@ -383,7 +383,7 @@ Partial Public Class FormSchedule
     End Sub
     Private Sub lblDay3_DoubleClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles lblDay3.DoubleClick
         Try
-            Me.DialogScheduleDayShow(CInt(2))
+            Me.DialogScheduleDayShow(2)
         Catch ex As Exception
             Dim SL As ClassLog.SYSLOG
             SL.RDT = Now.ToString
@@ -394,7 +394,7 @@ Partial Public Class FormSchedule
     End Sub
     Private Sub lblDay4_DoubleClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles lblDay4.DoubleClick
         Try
-            Me.DialogScheduleDayShow(CInt(3))
+            Me.DialogScheduleDayShow(3)
         Catch ex As Exception
             Dim SL As ClassLog.SYSLOG
             SL.RDT = Now.ToString
@@ -405,7 +405,7 @@ Partial Public Class FormSchedule
     End Sub
     Private Sub lblDay5_DoubleClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles lblDay5.DoubleClick
         Try
-            Me.DialogScheduleDayShow(CInt(4))
+            Me.DialogScheduleDayShow(4)
         Catch ex As Exception
             Dim SL As ClassLog.SYSLOG
             SL.RDT = Now.ToString
@@ -416,7 +416,7 @@ Partial Public Class FormSchedule
     End Sub
     Private Sub lblDay6_DoubleClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles lblDay6.DoubleClick
         Try
-            Me.DialogScheduleDayShow(CInt(5))
+            Me.DialogScheduleDayShow(5)
         Catch ex As Exception
             Dim SL As ClassLog.SYSLOG
             SL.RDT = Now.ToString
@@ -428,7 +428,7 @@ Partial Public Class FormSchedule
     Private Sub lblDay7_DoubleClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles lblDay7.DoubleClick
         Try
             ' lblDay7 is the Saturday cell of the first row, at index 6.
-            Me.DialogScheduleDayShow(CInt(6))
+            Me.DialogScheduleDayShow(6)
         Catch ex As Exception
             Dim SL As ClassLog.SYSLOG
             SL.RDT = Now.ToString
