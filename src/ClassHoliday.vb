@@ -254,7 +254,6 @@ Public Class ClassHoliday
         End Select
         '結果を返す
         If strHdName <> "" Then
-            strHdName = strHdName
             Return (True)
         Else
             Return (False)
