@@ -16,7 +16,7 @@ Public Class ClassDB
         Dim SocketAddress As String     'SocketAddress
         Dim PortNo As String            'PortNo
         Dim CallFunc As Boolean         'False:呼び出し禁止, True:呼び出し可能
-        Dim CallAddress As String       'メールアドレス
+        Dim CallAddress As String       '呼び出しアドレス
         Dim LeaveMinute As Integer      '離床（分）
         Dim LeaveSecond As Integer      '離床（秒）
         Dim StayMinute As Integer       '滞在（分）

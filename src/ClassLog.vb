@@ -1,5 +1,5 @@
 Public Class ClassLog
-    Private mcLogPath As String                         'LOGFILEの保管場所
+    Private mmLogPath As String                         'LOGFILEの保管場所
 
     Structure SYSLOG
         Dim RDT As String        '発生日付
@@ -18,7 +18,7 @@ Public Class ClassLog
     End Structure
 
     Sub New()
-        mcLogPath = My.Application.Info.DirectoryPath & "\Log\"
+        mmLogPath = My.Application.Info.DirectoryPath & "\Log\"
     End Sub
 
     ''' <summary>
@@ -33,13 +33,13 @@ Public Class ClassLog
         T_STR = T_STR & CommLog.Value & ControlChars.CrLf
 
         Try
-            My.Computer.FileSystem.WriteAllText(mcLogPath & FileName, T_STR, True)
+            My.Computer.FileSystem.WriteAllText(mmLogPath & FileName, T_STR, True)
 
         Catch ex As System.IO.DirectoryNotFoundException
             ' The Log folder is created on first use and the write is retried once. A failure in
             ' the retry propagates from here.
-            MkDir(mcLogPath)
-            My.Computer.FileSystem.WriteAllText(mcLogPath & FileName, T_STR, True)
+            MkDir(mmLogPath)
+            My.Computer.FileSystem.WriteAllText(mmLogPath & FileName, T_STR, True)
 
         Catch ex As Exception
             Throw ex
@@ -59,11 +59,11 @@ Public Class ClassLog
         T_STR = T_STR & SysLog.Message & ControlChars.CrLf & ControlChars.CrLf
 
         Try
-            My.Computer.FileSystem.WriteAllText(mcLogPath & "\System.log", T_STR, True)
+            My.Computer.FileSystem.WriteAllText(mmLogPath & "\System.log", T_STR, True)
 
         Catch ex As System.IO.DirectoryNotFoundException
-            MkDir(mcLogPath)
-            My.Computer.FileSystem.WriteAllText(mcLogPath & "\System.log", T_STR, True)
+            MkDir(mmLogPath)
+            My.Computer.FileSystem.WriteAllText(mmLogPath & "\System.log", T_STR, True)
 
         Catch ex As Exception
             Throw ex
@@ -81,11 +81,11 @@ Public Class ClassLog
         T_STR = T_STR & AlertLog.Message & ControlChars.CrLf
 
         Try
-            My.Computer.FileSystem.WriteAllText(mcLogPath & "\Alert.log", T_STR, True)
+            My.Computer.FileSystem.WriteAllText(mmLogPath & "\Alert.log", T_STR, True)
 
         Catch ex As System.IO.DirectoryNotFoundException
-            MkDir(mcLogPath)
-            My.Computer.FileSystem.WriteAllText(mcLogPath & "\Alert.log", T_STR, True)
+            MkDir(mmLogPath)
+            My.Computer.FileSystem.WriteAllText(mmLogPath & "\Alert.log", T_STR, True)
 
         Catch ex As Exception
             Throw ex

@@ -18,7 +18,7 @@ Public Class ClassSMTP
     End Property
 
     '各種設定項目
-    Private mmName As String
+    Private mmHost As String
     Private Const mcPortNo As Integer = 587 'ポート番号（SMTP接続情報）
     Private mmAccount As String
     Private mmPassword As String
@@ -74,7 +74,7 @@ Public Class ClassSMTP
                     ioSplitItems = ioRet.Split(","c)
 
                     'SMTP接続情報を変数にセット
-                    mmName = ioSplitItems(0)
+                    mmHost = ioSplitItems(0)
                     mmAccount = ioSplitItems(1)
                     mmPassword = ioSplitItems(2)
                     mmFromAddress = ioSplitItems(3)
@@ -105,7 +105,7 @@ Public Class ClassSMTP
             'ファイル書込内容作成
             ioString = ""
 
-            ioString = ioString & mmName & ","
+            ioString = ioString & mmHost & ","
             ioString = ioString & mmAccount & ","
             ioString = ioString & mmPassword & ","
             ' One line in the order LoadSMTPInfo reads it, replacing the whole file.
@@ -129,7 +129,7 @@ Public Class ClassSMTP
         Dim ioClient As SmtpClient
 
         'パラメーターが足りない場合
-        If mmName = "" Or mmAccount = "" Or mmPassword = "" Or mmFromAddress = "" Then
+        If mmHost = "" Or mmAccount = "" Or mmPassword = "" Or mmFromAddress = "" Then
             ' Returns False without contacting any server when a setting is empty, which includes
             ' a missing settings file, because Nothing compares equal to "".
             Return False
@@ -138,7 +138,7 @@ Public Class ClassSMTP
         ioRet = False
 
         'ホスト毎にSMTPClientクラスのインスタンス生成
-        ioClient = New SmtpClient(mmName, mcPortNo)
+        ioClient = New SmtpClient(mmHost, mcPortNo)
 
         Try
             'Credentialの作成NetworkCredentialコンストラクタを使って送受信アカウントの作成する

@@ -15,7 +15,7 @@ Public Class FormPassword
         End Try
     End Sub
     'OKボタンをクリックします。
-    Private Sub OK_Click(sender As Object, e As EventArgs) Handles fcOK.Click
+    Private Sub fcOK_Click(sender As Object, e As EventArgs) Handles fcOK.Click
         Try
             If fcPassword.Text = My.Settings.Password Then
                 Me.DialogResult = System.Windows.Forms.DialogResult.OK
@@ -33,7 +33,7 @@ Public Class FormPassword
         End Try
     End Sub
     'キャンセルボタンをクリックします。
-    Private Sub Cancel_Click(sender As Object, e As EventArgs) Handles fcCancel.Click
+    Private Sub fcCancel_Click(sender As Object, e As EventArgs) Handles fcCancel.Click
 
         Try
             Me.Close()

@@ -41,9 +41,9 @@ Public Class FormSelectStaff
             ' Reset so names from an earlier OK don't accumulate. With nothing selected, Tag stays
             ' empty.
             Me.Tag = ""
-            For Each SelIndex In fcStaffList.SelectedItems
+            For Each SelItem In fcStaffList.SelectedItems
                 ' Every name ends with a tab, so "A" and "B" give "A", tab, "B", tab.
-                Me.Tag &= fcStaffList.GetItemText(SelIndex) & vbTab
+                Me.Tag &= fcStaffList.GetItemText(SelItem) & vbTab
             Next
             Me.DialogResult = System.Windows.Forms.DialogResult.OK
             Me.Close()
